@@ -1,0 +1,4 @@
+Public Class frm_info
+    Inherits Form
+    Friend WithEvents tblPerformanceDetails As New DataGridView
+End Class
