@@ -7,6 +7,15 @@ Public Class ListAirCondensingUnits
     Public Condensatori As New ListCondensatori
     Public Ventilatori As New ListVentilatori
 
+    Public Sub Carica(ByVal dbFolder As String, ByVal famiglia As FamigliaUnità)
+    End Sub
+
+    Public ReadOnly Property Count As Integer
+        Get
+            Return xList.Count
+        End Get
+    End Property
+
     Default Public ReadOnly Property Item(ByVal i As Integer) As AirCondensingUnit
         Get
             Return xList(i)
@@ -15,6 +24,7 @@ Public Class ListAirCondensingUnits
 End Class
 
 Public Class AirCondensingUnit
+    Public Nome As String = ""
     Public KeySeries As Integer
     Public Drawing2D As String = ""
     Public Lunghezza As Double
@@ -54,6 +64,7 @@ End Class
 Public Class Condensatore
     Public Key As Integer
     Public Volume As Double
+    Public UA As Double
 End Class
 
 Public Class ListVentilatori

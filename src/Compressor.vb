@@ -45,7 +45,18 @@ Public Class Compressor
     Public LRA(1) As Double
     Public ConnectionDraw As String = ""
     Public ConnectionPDF As String = ""
+    Public HasEco As Boolean
+    Public PolySH As Double = 10
+    Public PolySC As Double
     Private xMotorFactor As Double = 1
+
+    Public Function Coefficienti(ByVal refrigerant As String, ByVal grandezza As Integer, Optional ByVal eco As Boolean = False) As Double()
+        Return Nothing
+    End Function
+
+    Public Function MotorConnections(ByVal pSupDisp As String) As List(Of String)
+        Return New List(Of String)
+    End Function
 
     Public ReadOnly Property Cooling_Limit_Count As Integer
         Get

@@ -92,6 +92,8 @@ Public Class Performance
     Public pEco_Sat As Double
     Public pEvap As Double
 
+    Public Ta As Double
+    Public UA_Cond As Double
     Private xPunti As New Dictionary(Of String, PuntoCiclo)
 
     Default Public ReadOnly Property Punto(ByVal nome As String) As PuntoCiclo
@@ -100,6 +102,9 @@ Public Class Performance
             Return xPunti(nome)
         End Get
     End Property
+
+    Public Sub Calcola(ByVal comp As Compressor)
+    End Sub
 
     Public Function CalcTdis(ByVal h As Double) As Double
         Return 0

@@ -16,12 +16,6 @@ Partial Public Class TecData
     Private Sub GestisciDocumentazione()
     End Sub
 
-    Private Sub GestisciEcodesign()
-    End Sub
-
     Private Sub box_DrawingsUnitsOption_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
-    End Sub
-
-    Private Sub cmd_calc_poly_poly_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmd_calc_poly_poly.Click
     End Sub
 End Class

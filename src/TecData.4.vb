@@ -22,9 +22,9 @@ Partial Public Class TecData
         bs = New TechnicalData
 
         If Not frmMainScreen.gbIsAirCondUnit Then
-            bs.CreateData(Application.StartupPath & "\DB\", keyComp, frmMainScreen.Famiglie(frmMainScreen.box_Family.SelectedIndex, "index").table)
+            bs.CreateData(My.Application.Info.DirectoryPath & "/DB/", keyComp, frmMainScreen.Famiglie(frmMainScreen.box_Family.SelectedIndex, "index").table)
         Else
-            bs.CreateData(Application.StartupPath & "\DB\", keyComp, frmMainScreen.Famiglie(frmMainScreen.gbUnitàCondensantiAria.Compressori.ModelDef, "key").table)
+            bs.CreateData(My.Application.Info.DirectoryPath & "/DB/", keyComp, frmMainScreen.Famiglie(frmMainScreen.gbUnitàCondensantiAria.Compressori.ModelDef, "key").table)
         End If
 
         ' Any failure loading a drawing resets both images to 5x5 blanks, so the zoom below always
@@ -35,27 +35,27 @@ Partial Public Class TecData
                     ' The ECO drawing name comes from inserting "_ECO" before ".emf", e.g. "X.emf"
                     ' becomes "X_ECO.emf". Replace is case-sensitive, so a name ending in ".EMF"
                     ' loads the plain drawing twice.
-                    ImgHigh = System.Drawing.Image.FromFile(String.Concat(Application.StartupPath, "\Figures\Drawing\", bs.Drawing2D.Replace(".emf", "_ECO.emf")))
-                    ImgHigh2 = System.Drawing.Image.FromFile(String.Concat(Application.StartupPath, "\Figures\Drawing\", bs.Drawing2D))
+                    ImgHigh = System.Drawing.Image.FromFile(String.Concat(My.Application.Info.DirectoryPath, "/figures/Drawing/", bs.Drawing2D.Replace(".emf", "_ECO.emf")))
+                    ImgHigh2 = System.Drawing.Image.FromFile(String.Concat(My.Application.Info.DirectoryPath, "/figures/Drawing/", bs.Drawing2D))
                     box_DrawingsOption.Enabled = True
                 Else
-                    ImgHigh = System.Drawing.Image.FromFile(String.Concat(Application.StartupPath, "\Figures\Drawing\", bs.Drawing2D))
-                    ImgHigh2 = System.Drawing.Image.FromFile(String.Concat(Application.StartupPath, "\Figures\Drawing\", bs.Drawing2D))
+                    ImgHigh = System.Drawing.Image.FromFile(String.Concat(My.Application.Info.DirectoryPath, "/figures/Drawing/", bs.Drawing2D))
+                    ImgHigh2 = System.Drawing.Image.FromFile(String.Concat(My.Application.Info.DirectoryPath, "/figures/Drawing/", bs.Drawing2D))
                     box_DrawingsOption.Enabled = False
                 End If
             Else
                 Select Case frmMainScreen.gbUnitàCondensantiAria(frmMainScreen.box_Unit.SelectedIndex).KeySeries
                     Case 1, 2, 3, 4, 101, 111, 121, 131
-                        ImgHigh2 = System.Drawing.Image.FromFile(String.Concat(Application.StartupPath, "\Figures\Drawing\", frmMainScreen.gbUnitàCondensantiAria(frmMainScreen.box_Unit.SelectedIndex).Drawing2D))
+                        ImgHigh2 = System.Drawing.Image.FromFile(String.Concat(My.Application.Info.DirectoryPath, "/figures/Drawing/", frmMainScreen.gbUnitàCondensantiAria(frmMainScreen.box_Unit.SelectedIndex).Drawing2D))
                         ' The full drawing is the text before the first "_" plus "_full.emf", e.g.
                         ' "AB_3.emf" becomes "AB_full.emf". Note that ImgHigh holds the full view
                         ' here, while in the compressor branch ImgHigh holds the ECO view.
-                        ImgHigh = System.Drawing.Image.FromFile(String.Concat(Application.StartupPath, "\Figures\Drawing\", Split(frmMainScreen.gbUnitàCondensantiAria(frmMainScreen.box_Unit.SelectedIndex).Drawing2D, "_")(0), "_full.emf"))
+                        ImgHigh = System.Drawing.Image.FromFile(String.Concat(My.Application.Info.DirectoryPath, "/figures/Drawing/", Split(frmMainScreen.gbUnitàCondensantiAria(frmMainScreen.box_Unit.SelectedIndex).Drawing2D, "_")(0), "_full.emf"))
                         box_DrawingsOption.Enabled = True
 
                     Case Else
-                        ImgHigh2 = System.Drawing.Image.FromFile(String.Concat(Application.StartupPath, "\Figures\Drawing\", frmMainScreen.gbUnitàCondensantiAria(frmMainScreen.box_Unit.SelectedIndex).Drawing2D))
-                        ImgHigh = System.Drawing.Image.FromFile(String.Concat(Application.StartupPath, "\Figures\Drawing\", frmMainScreen.gbUnitàCondensantiAria(frmMainScreen.box_Unit.SelectedIndex).Drawing2D))
+                        ImgHigh2 = System.Drawing.Image.FromFile(String.Concat(My.Application.Info.DirectoryPath, "/figures/Drawing/", frmMainScreen.gbUnitàCondensantiAria(frmMainScreen.box_Unit.SelectedIndex).Drawing2D))
+                        ImgHigh = System.Drawing.Image.FromFile(String.Concat(My.Application.Info.DirectoryPath, "/figures/Drawing/", frmMainScreen.gbUnitàCondensantiAria(frmMainScreen.box_Unit.SelectedIndex).Drawing2D))
                         box_DrawingsOption.Enabled = False
 
                 End Select
@@ -334,8 +334,8 @@ Partial Public Class TecData
             Try
                 ' If this load fails, gbConn keeps its previous image while the shown diagram
                 ' becomes blank.
-                gbConn = System.Drawing.Image.FromFile(String.Concat(Application.StartupPath, "\figures\elcon\", myComp.ConnectionDraw))
-                pbox_Connect.BackgroundImage = New Bitmap(String.Concat(Application.StartupPath, "\figures\elcon\", myComp.ConnectionDraw))
+                gbConn = System.Drawing.Image.FromFile(String.Concat(My.Application.Info.DirectoryPath, "/figures/elcon/", myComp.ConnectionDraw))
+                pbox_Connect.BackgroundImage = New Bitmap(String.Concat(My.Application.Info.DirectoryPath, "/figures/elcon/", myComp.ConnectionDraw))
                 pbox_Connect.BackgroundImageLayout = ImageLayout.Zoom
             Catch
                 pbox_Connect.BackgroundImage = New Bitmap(5, 5)

@@ -536,7 +536,7 @@ Partial Public Class TecData
             If Not My.Forms.frmMainScreen.gbIsAirCondUnit Then
                 ' Any failure to open the file, such as a missing PDF or no associated viewer,
                 ' ends in the same message shown for condensing units.
-                Process.Start(Application.StartupPath & "\doc\" & My.Forms.frmMainScreen.Compressori.Item(gbComp, "index").ConnectionPDF)
+                Process.Start(My.Application.Info.DirectoryPath & "/doc/" & My.Forms.frmMainScreen.Compressori.Item(gbComp, "index").ConnectionPDF)
             Else
                 MsgBox("PDF " & My.Forms.frmMainScreen.gbDizionario.Desc2(281), MsgBoxStyle.Critical, Nothing)
             End If

@@ -92,7 +92,7 @@ Partial Class TecData
         sf.Alignment = StringAlignment.Far : sf.LineAlignment = StringAlignment.Center
 
 
-        e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\figures\logo\Logo_welrevio.emf"), a_x, 50, 157, 64)
+        e.Graphics.DrawImage(Image.FromFile(My.Application.Info.DirectoryPath & "/figures/logo/Logo_welrevio.emf"), a_x, 50, 157, 64)
 
 
         y = a_Y
@@ -1397,7 +1397,7 @@ Partial Class TecData
                     y += wDoc
                     Dim ImgErp As Image = New Bitmap(5, 5)
 
-                    ImgErp = Image.FromFile(Application.StartupPath & "\figures\logo\ERP.emf")
+                    ImgErp = Image.FromFile(My.Application.Info.DirectoryPath & "/figures/logo/ERP.emf")
                     If frmMainScreen.EcoDesignCert = Welrevio.ErpCertification.Logo Then
                         ' Logo height equals the heading block (y − startLine), its width
                         ' keeps the aspect ratio, and its right edge is at a_X2. The block is
