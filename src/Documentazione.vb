@@ -3,5 +3,8 @@
 ''' </summary>
 Public Class Documentazione
     Public Drawing2D As String = ""
-    Public DocumentName As New List(Of String)
+    Public DocumentName(99) As String
+
+    Public Sub Carica(ByVal dbFolder As String, ByVal nome As String)
+    End Sub
 End Class
