@@ -7,7 +7,57 @@ Public Class ListAirCondensingUnits
     Public Condensatori As New ListCondensatori
     Public Ventilatori As New ListVentilatori
 
+    ''' <summary>
+    ''' Carica le unità della famiglia (DB/table.txt), i loro compressori dalla famiglia di
+    ''' compressori indicata in FamiglieUnita.txt (uno per unità, nello stesso ordine), e i record
+    ''' di DB/Condensatori.txt e DB/Ventilatori.txt (uno per velocità dei ventilatori, chiavi
+    ''' consecutive da KeyCond_1 e KeyVent_1).
+    ''' </summary>
     Public Sub Carica(ByVal dbFolder As String, ByVal famiglia As FamigliaUnità)
+        Dim famiglie As New ListFamiglie
+        famiglie.Carica(dbFolder)
+        Dim tutti As New ListWelrevioCompressors
+        tutti.Carica(dbFolder, famiglie(famiglia.FamigliaCompressori, "key"))
+        xList.Clear()
+        Compressori = New ListWelrevioCompressors
+        Compressori.ModelDef = tutti.ModelDef
+        For Each r As Dictionary(Of String, String) In LetturaDB.Leggi(dbFolder, famiglia.table & ".txt")
+            Dim u As New AirCondensingUnit
+            With u
+                .Nome = r("Nome")
+                .KeySeries = CInt(r("KeySeries"))
+                .Drawing2D = r("Drawing2D")
+                .Lunghezza = LetturaDB.Num(r("Lunghezza"))
+                .Larghezza = LetturaDB.Num(r("Larghezza"))
+                .Altezza = LetturaDB.Num(r("Altezza"))
+                .LunghezzaBase = LetturaDB.Num(r("LunghezzaBase"))
+                .AltezzaCond = LetturaDB.Num(r("AltezzaCond"))
+                .Interasse_F = LetturaDB.Num(r("Interasse_F"))
+                .Interasse_G = LetturaDB.Num(r("Interasse_G"))
+                .HousingLunghezza = LetturaDB.Num(r("HousingLunghezza"))
+                .HousingLarghezza = LetturaDB.Num(r("HousingLarghezza"))
+                .HousingAltezza = LetturaDB.Num(r("HousingAltezza"))
+                .HousingPeso = LetturaDB.Num(r("HousingPeso"))
+                .Peso = LetturaDB.Num(r("Peso"))
+                .RubAsp = LetturaDB.Num(r("RubAsp"))
+                .RubLiq = LetturaDB.Num(r("RubLiq"))
+                .RubAspInch = r("RubAspInch")
+                .RubLiqInch = r("RubLiqInch")
+                .KeyCond_1 = CInt(r("KeyCond_1"))
+                .KeyVent_1 = CInt(r("KeyVent_1"))
+                .nVent = CInt(r("nVent"))
+                .RicName = r("RicName")
+                .RicVolume = LetturaDB.Num(r("RicVolume"))
+                .NoisePowerLevel = LetturaDB.Num(r("NoisePowerLevel"))
+                .velRatedKey = CInt(r("velRatedKey"))
+            End With
+            xList.Add(u)
+            Compressori.Add(tutti(CInt(r("CompKey")), "key"))
+        Next
+        Condensatori = New ListCondensatori
+        Condensatori.Carica(dbFolder)
+        Ventilatori = New ListVentilatori
+        Ventilatori.Carica(dbFolder)
     End Sub
 
     Public ReadOnly Property Count As Integer
@@ -54,6 +104,14 @@ End Class
 
 Public Class ListCondensatori
     Private xList As New List(Of Condensatore)
+
+    ''' <summary>DB/Condensatori.txt: Key;Volume (dm³);UA (W/K alla velocità dei ventilatori del record).</summary>
+    Friend Sub Carica(ByVal dbFolder As String)
+        For Each r As Dictionary(Of String, String) In LetturaDB.Leggi(dbFolder, "Condensatori.txt")
+            xList.Add(New Condensatore With {.Key = CInt(r("Key")), .Volume = LetturaDB.Num(r("Volume")), .UA = LetturaDB.Num(r("UA"))})
+        Next
+    End Sub
+
     Default Public ReadOnly Property Item(ByVal k As Integer, ByVal mode As String) As Condensatore
         Get
             Return xList.Find(Function(c) c.Key = k)
@@ -69,6 +127,27 @@ End Class
 
 Public Class ListVentilatori
     Private xList As New List(Of Ventilatore)
+
+    ''' <summary>
+    ''' DB/Ventilatori.txt: Key;Volume_flow (m³/h);PowerSupply ("230/1/50");NomPower_50Hz;NomPower_60Hz (W);
+    ''' NomCurrent_50Hz;NomCurrent_60Hz (A).
+    ''' </summary>
+    Friend Sub Carica(ByVal dbFolder As String)
+        For Each r As Dictionary(Of String, String) In LetturaDB.Leggi(dbFolder, "Ventilatori.txt")
+            Dim v As New Ventilatore
+            With v
+                .Key = CInt(r("Key"))
+                .Volume_flow = LetturaDB.Num(r("Volume_flow"))
+                .PowerSupply = r("PowerSupply")
+                .NomPower_50Hz = LetturaDB.Num(r("NomPower_50Hz"))
+                .NomPower_60Hz = LetturaDB.Num(r("NomPower_60Hz"))
+                .NomCurrent_50Hz = LetturaDB.Num(r("NomCurrent_50Hz"))
+                .NomCurrent_60Hz = LetturaDB.Num(r("NomCurrent_60Hz"))
+            End With
+            xList.Add(v)
+        Next
+    End Sub
+
     Default Public ReadOnly Property Item(ByVal k As Integer, ByVal mode As String) As Ventilatore
         Get
             Return xList.Find(Function(v) v.Key = k)

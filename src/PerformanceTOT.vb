@@ -109,7 +109,7 @@ Public Class PerformanceTOT
                                 Case "A", "B", "D", "F", "Q"
                                     xPSingleComp(i).CName = xPSingleComp(i).CName & "-4SU"
                                 Case Else
-                                    xPSingleComp(i).CName = xPSingleComp(i).CName & "-2NU"
+                                    xPSingleComp(i).CName = xPSingleComp(i).CName & "-4PU"
                             End Select
                     End Select
                 ElseIf frmMainScreen.Compressori.ModelDef > 158 AndAlso frmMainScreen.Compressori.ModelDef < 201 AndAlso xPSingleComp(i).CName <> "CXW51-100-428Y" AndAlso xPSingleComp(i).CName <> "CXW91-140-620Y" AndAlso xPSingleComp(i).CName <> "CXWI51-100-428Y" AndAlso xPSingleComp(i).CName <> "CXWI91-140-620Y" AndAlso xPSingleComp(i).CName <> "CXWP51-100-428Y" AndAlso xPSingleComp(i).CName <> "CXWP91-140-620Y" AndAlso frmMainScreen.gbUM(16).Unità = "60 Hz" AndAlso Not xPSingleComp(i).CName.Contains("AX") Then

@@ -26,7 +26,7 @@ Partial Public Class TecData
     ''' compressor choice are not read again: SingleComp.Compressor must already be set, and only
     ''' the motor data and automatic connection are recomputed.
     ''' </summary>
-    Private Sub AcquisizioneDatiSelezione(n As Integer, ByRef SingleComp As Performance, Optional iscalcallpolyiter As Boolean = False)
+    Friend Sub AcquisizioneDatiSelezione(n As Integer, ByRef SingleComp As Performance, Optional iscalcallpolyiter As Boolean = False)
         Dim cbox As ComboBox
         Dim ud As NumericUpDown
         Dim frmMS As frmMainScreen = My.Forms.frmMainScreen

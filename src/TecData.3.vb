@@ -8,7 +8,7 @@ Partial Public Class TecData
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub TecData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TecData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim c As New Performance
         ' Held False while every control below is filled from the main screen, and set True only
         ' as the last step of the load.

@@ -39,7 +39,7 @@ Partial Public Class TecData
     ''' </summary>
     Dim gbZoom As Double
 
-    Private Sub pBox_AppEnvelope_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pBox_AppEnvelope_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pBox_AppEnvelope.Paint
 
         Dim p As Pen = New Pen(Color.Black)
         Dim ir As Integer
@@ -279,7 +279,7 @@ Partial Public Class TecData
 
     End Sub
 
-    Private Sub boxMotoreGiuntoCoprigiunto_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub boxMotoreGiuntoCoprigiunto_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles boxMotoreGiuntoCoprigiunto.SelectedIndexChanged
         'RIEMPIRE LA TABELLA CON: KW-ALBERO MOTORE - ALBERO COMPR - GIUNTO - COPRIGIUNTO
         Dim temp() As String
         Dim Chiave As Integer
@@ -402,7 +402,7 @@ Partial Public Class TecData
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
-    Private Sub cmd_Zoom_più_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd_Zoom_più_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Zoom_più.Click
         gbZoom *= 1.25
         Dim H As Integer
         Dim V As Integer
@@ -425,7 +425,7 @@ Partial Public Class TecData
 
     End Sub
 
-    Private Sub cmd_Zoom_meno_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd_Zoom_meno_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Zoom_meno.Click
         gbZoom /= 1.25
         Dim H As Integer
         Dim V As Integer
@@ -435,7 +435,7 @@ Partial Public Class TecData
         Me.pbox_Drawing.Refresh()
     End Sub
 
-    Private Sub pbox_Drawing_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pbox_Drawing_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbox_Drawing.Paint
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         Dim H As Integer
         Dim V As Integer
@@ -451,10 +451,10 @@ Partial Public Class TecData
         End If
     End Sub
 
-    Private Sub TecData_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TecData_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
     End Sub
 
-    Private Sub cmd_Zoom_std_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd_Zoom_std_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Zoom_std.Click
         Dim Wzoom As Double
         Dim Hzoom As Double
         Dim H As Integer
@@ -476,7 +476,7 @@ Partial Public Class TecData
         Me.pbox_Drawing.Refresh()
     End Sub
 
-    Private Sub panel_Drawing_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub panel_Drawing_Paint(sender As Object, e As PaintEventArgs) Handles panel_Drawing.Paint
         With panel_Drawing
             Dim aa As Integer = .ClientRectangle.Left
             Dim bb As Integer = .ClientRectangle.Left + .ClientRectangle.Width
@@ -488,7 +488,7 @@ Partial Public Class TecData
         End With
     End Sub
 
-    Private Sub ud_Distance_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_Distance_ValueChanged(sender As Object, e As EventArgs) Handles ud_Distance.ValueChanged
         ' Does nothing until gbConsenso is True.
         If Me.gbConsenso = True Then
 
@@ -530,7 +530,7 @@ Partial Public Class TecData
         End If
     End Sub
 
-    Private Sub cmd_ConnectionPDF_Click(sender As Object, e As EventArgs)
+    Private Sub cmd_ConnectionPDF_Click(sender As Object, e As EventArgs) Handles cmd_ConnectionPDF.Click
         Try
             Dim myProcess As New Process
             If Not My.Forms.frmMainScreen.gbIsAirCondUnit Then
@@ -545,7 +545,7 @@ Partial Public Class TecData
         End Try
     End Sub
 
-    Private Sub cmd_Export_poly_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd_Export_poly_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Export_poly.Click
 
         Dim Appunti As New Appunti
         Dim SingleComp As Compressor

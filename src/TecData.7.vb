@@ -26,7 +26,7 @@ Partial Public Class TecData
 
 #Region "Exports"
 
-    Private Sub cmd_Export_polyCustom_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmd_Export_polyCustom_Click(sender As System.Object, e As System.EventArgs) Handles cmd_Export_polyCustom.Click
         Dim appunti As New LibreriaUtility.Appunti
         With appunti
             .Clear()
@@ -81,7 +81,7 @@ Partial Public Class TecData
         MsgBox(frmMainScreen.gbDizionario.Desc2(2115), MsgBoxStyle.Information)
     End Sub
 
-    Private Sub cmd_Export_Perf_Click(sender As Object, e As EventArgs)
+    Private Sub cmd_Export_Perf_Click(sender As Object, e As EventArgs) Handles cmd_Export_Perf.Click
         Dim appunti As New LibreriaUtility.Appunti
         Dim c As Compressor
         Dim cboEco As ComboBox
@@ -208,7 +208,7 @@ Partial Public Class TecData
         MsgBox(frmMainScreen.gbDizionario.Desc2(2115), MsgBoxStyle.Information)
     End Sub
 
-    Private Sub cmd_Export_Coupling_Click(sender As Object, e As EventArgs)
+    Private Sub cmd_Export_Coupling_Click(sender As Object, e As EventArgs) Handles cmd_Export_Coupling.Click
         Dim appunti As New LibreriaUtility.Appunti
         With appunti
             .Clear()
@@ -224,7 +224,7 @@ Partial Public Class TecData
         MsgBox(frmMainScreen.gbDizionario.Desc2(2115), MsgBoxStyle.Information)
     End Sub
 
-    Private Sub cmd_Export_Sound_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmd_Export_Sound_Click(sender As System.Object, e As System.EventArgs) Handles cmd_Export_Sound.Click
         Dim appunti As New LibreriaUtility.Appunti
         Dim c As Compressor
         With frmMainScreen
@@ -252,7 +252,7 @@ Partial Public Class TecData
         MsgBox(frmMainScreen.gbDizionario.Desc2(2115), MsgBoxStyle.Information)
     End Sub
 
-    Private Sub cmd_Export_Tec_Click(sender As Object, e As EventArgs)
+    Private Sub cmd_Export_Tec_Click(sender As Object, e As EventArgs) Handles cmd_Export_Tec.Click
         Dim appunti As New LibreriaUtility.Appunti
         With appunti
             .Clear()
@@ -269,7 +269,7 @@ Partial Public Class TecData
 
 #End Region
 
-    Private Sub cmd_print_Click(sender As Object, e As EventArgs)
+    Private Sub cmd_print_Click(sender As Object, e As EventArgs) Handles cmd_print.Click
         ' Any error in the print dialogs or preview is skipped silently, so frm_printTech.Dispose
         ' below still runs. Disposing the default instance means the next use of frm_printTech
         ' gets a fresh form.
@@ -291,7 +291,7 @@ Partial Public Class TecData
 #Region "Eventi"
 
 
-    Private Sub ud_TeStart_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub ud_TeStart_KeyDown(sender As Object, e As KeyEventArgs) Handles ud_TeStart.KeyDown
         ' These Ctrl shortcuts reveal buttons that start out hidden. Ctrl+S sets calcpolystep, and
         ' nothing in this form sets it back to False.
         If e.KeyCode = Keys.K And e.Control Then
@@ -305,34 +305,34 @@ Partial Public Class TecData
         End If
     End Sub
 
-    Private Sub ud_TeStart_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_TeStart_ValueChanged(sender As Object, e As EventArgs) Handles ud_TeStart.ValueChanged
         ' Any change to an input wipes the performance grid, so results from older settings are
         ' never shown or exported next to new ones. Once the columns are gone, a performance
         ' export copies only the heading block.
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
-    Private Sub ud_TeEnd_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_TeEnd_ValueChanged(sender As Object, e As EventArgs) Handles ud_TeEnd.ValueChanged
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
-    Private Sub ud_TeInc_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_TeInc_ValueChanged(sender As Object, e As EventArgs) Handles ud_TeInc.ValueChanged
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
-    Private Sub ud_TcStart_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_TcStart_ValueChanged(sender As Object, e As EventArgs) Handles ud_TcStart.ValueChanged
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
-    Private Sub ud_TcEnd_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_TcEnd_ValueChanged(sender As Object, e As EventArgs) Handles ud_TcEnd.ValueChanged
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
-    Private Sub ud_TcInc_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_TcInc_ValueChanged(sender As Object, e As EventArgs) Handles ud_TcInc.ValueChanged
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
-    Private Sub ud_SC_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_SC_ValueChanged(sender As Object, e As EventArgs) Handles ud_SC.ValueChanged
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
@@ -344,7 +344,7 @@ Partial Public Class TecData
         lbl_title1.Visible = False
     End Sub
 
-    Private Sub ud_OH_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_OH_ValueChanged(sender As Object, e As EventArgs) Handles ud_OH.ValueChanged
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
@@ -354,7 +354,7 @@ Partial Public Class TecData
         lbl_title1.Visible = False
     End Sub
 
-    Private Sub ud_EvOH_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_EvOH_ValueChanged(sender As Object, e As EventArgs) Handles ud_EvOH.ValueChanged
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
@@ -364,7 +364,7 @@ Partial Public Class TecData
         lbl_title1.Visible = False
     End Sub
 
-    Private Sub ud_F_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub ud_F_ValueChanged(sender As Object, e As EventArgs) Handles ud_F.ValueChanged
         tblPerformanceDetails.Columns.Clear()
     End Sub
 
@@ -374,7 +374,7 @@ Partial Public Class TecData
         lbl_title1.Visible = False
     End Sub
 
-    Private Sub ck_freq_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ck_freq_CheckedChanged(sender As Object, e As EventArgs) Handles ck_freq.CheckedChanged
         ' ud_F is editable only while ck_freq is checked. The performance export reads ud_F only
         ' in that state too.
         If ck_freq.Checked Then

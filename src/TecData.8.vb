@@ -22,7 +22,7 @@ Partial Public Class TecData
     Friend WithEvents ud_TcStart As System.Windows.Forms.NumericUpDown
     Friend WithEvents opt_1 As System.Windows.Forms.RadioButton
 
-    Private Sub PrintDocument1_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
         ' The performance table is printed only with at least 2 rows and 3 columns; smaller tables
         ' drop the performance page from the count.
         If tblPerformanceDetails.Rows.Count < 2 Or tblPerformanceDetails.Columns.Count < 3 Then

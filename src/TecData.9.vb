@@ -10,7 +10,7 @@ Partial Class TecData
     ''' prints counts a page and leaves the group advance to the end of the method. Coordinates
     ''' are in the default printer page unit, hundredths of an inch.
     ''' </summary>
-    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
         Dim FontTitle9 As New Font("Arial", 7, FontStyle.Regular)
         Dim FontTitle0 As New Font("Arial", 8, FontStyle.Regular)
