@@ -42,7 +42,7 @@ Public Class Performance
     Public MassFlow_Inj_VS As Double
     Public MassFlow_Mand_FS As Double
     Public MassFlow_Mand_VS As Double
-    Public Mode As Integer
+    Public Mode As enuMode
     Public MotorAlimentazione As String = ""
     Public MotorConnessione As String = ""
     Public MotorDescription As String = ""
