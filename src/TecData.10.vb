@@ -30,6 +30,9 @@ Partial Public Class TecData
             .AllowUserToResizeRows = False
             .ReadOnly = True
             .RowHeadersVisible = False
+            .ColumnHeadersVisible = False
+            .DefaultCellStyle.SelectionBackColor = Color.White
+            .DefaultCellStyle.SelectionForeColor = Color.Black
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             .BackgroundColor = Color.White
             .BorderStyle = BorderStyle.None
@@ -89,17 +92,25 @@ Partial Public Class TecData
                 End If
             Next
 
+            ' Colonne strette a sinistra del pannello delle condizioni, intestazioni su tre righe
+            ' come nella stampa.
+            For Each col As DataGridViewColumn In tblPoly_EN.Columns
+                col.Width = If(col.Index = 0, 40, 88)
+            Next
+            tblPoly_EN.ColumnHeadersHeight = 46
+
             ' Per i transcritici D è la pressione al gas cooler.
             If k.Type = "SK" Then
-                lbl_legendSD.Text = "S= Tevap [°C]    ; D= Tcond [°C]"
-                lbl_SC.Text = .gbDizionario.Desc2(124) & " = " & .gbUM(6).CustomUMs(k.PolySC) & " " & .gbUM(6).Unità
+                lbl_legendSD.Text = "S= Tevap    ; D= Tcond"
+                lbl_SC.Text = .gbDizionario.Desc2(124) & " = " & .gbUM(6).CustomUMs(k.PolySC)
             Else
-                lbl_legendSD.Text = "S= Tevap [°C]    ; D= p Cond [bar]"
+                lbl_legendSD.Text = "S= Tevap    ; D= p Cond"
+                lbl_formula_poly.Text = lbl_formula_poly.Text.Replace("D=Tcond", "D=p Cond")
                 ' Senza "=" la stampa salta la riga del sottoraffreddamento.
                 lbl_SC.Text = ""
             End If
-            lbl_legendSD.Visible = True
-            lbl_Tasp.Text = .gbDizionario.Desc2(95) & " = " & .gbUM(6).CustomUMs(k.PolySH) & " " & .gbUM(6).Unità
+            lbl_legendSD.Visible = k.Type <> "SK"
+            lbl_Tasp.Text = .gbDizionario.Desc2(95) & " = " & .gbUM(6).CustomUMs(k.PolySH)
         End With
     End Sub
 

@@ -320,7 +320,8 @@ Partial Public Class TecData
 
     ' Regulation (EU) 2015/1095, condensing units. Rated at evaporating temperature -10 °C (medium
     ' temperature, MT) or -35 °C (low temperature, LT), ambient 32 °C, suction gas temperature 20 °C,
-    ' subcooling 3 K, the fans at the unit's rated speed (velRatedKey 1…4). Ambient temperatures of
+    ' subcooling 3 K, the fans at the unit's rated speed: velRatedKey 4, 3, 2, 1 is fan speed 1 (the
+    ' fastest), 2, 3, 4 of box_fanSpeed, as the EC signal 10 − 2·(4 − velRatedKey) V. Ambient temperatures of
     ' rating points A, B, C, D and of point 3 (full load at 43 °C); the small units (below) declare
     ' A, 2 (25 °C) and 3 instead.
     Private Shared ReadOnly TambEco() As Double = {32, 25, 15, 5, 43}
@@ -350,7 +351,7 @@ Partial Public Class TecData
         Dim UA As Double
         With frmMainScreen.gbUnitàCondensantiAria
             unità = .Item(gbBoxUnitIndex)
-            UA = .Condensatori(unità.KeyCond_1 + unità.velRatedKey - 1, "key").UA
+            UA = .Condensatori(unità.KeyCond_1 + 4 - unità.velRatedKey, "key").UA
         End With
         For a As Integer = 0 To 1
             For k As Integer = 0 To 4
@@ -368,7 +369,17 @@ Partial Public Class TecData
                 c.VS = 0
                 c.StepValue = 100
                 c.isEco = 0
-                c.Calcola(CompressoreSelezionato(c))
+                Dim comp As Compressor = CompressoreSelezionato(c)
+                c.Calcola(comp)
+                ' Below the envelope the unit's head-pressure control holds the condensing
+                ' temperature at the envelope's lowest (as at point D, 5 °C).
+                Dim TeMin As Double, TeMax As Double, TcMin As Double, TcMax As Double
+                comp.CalcLimEstremi(TeMin, TeMax, TcMin, TcMax)
+                If c.ErrorCode <> "" And c.Tc < TcMin Then
+                    c.UA_Cond = 0
+                    c.Tc = TcMin
+                    c.Calcola(comp)
+                End If
                 dentro(a, k) = (c.ErrorCode = "")
                 P(a, k) = c.CoolingCapacity_FS
                 D(a, k) = c.PowerInput_FS

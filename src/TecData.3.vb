@@ -292,6 +292,7 @@ Partial Public Class TecData
 
             Else
                 Me.lbl_F_UM.Text = .gbUM(8).Unità
+                Me.lbl_F_UM_poly.Text = .gbUM(8).Unità
                 If Not tabInfo.TabPages.Contains(tabCoupling) Then ShowTabPage(tabInfo, "tabCoupling", -1)
             End If
 

@@ -169,18 +169,19 @@ Partial Class frmMainScreen
         Me.grp_Certification.Name = "grp_Certification"
         Posa(Me.grp_Certification, Me.lbl_cert_title, "lbl_cert_title", 10, 18, 280)
         Me.lbl_cert_title.Font = New System.Drawing.Font(Me.lbl_cert_title.Font, System.Drawing.FontStyle.Bold)
-        Posa(Me.grp_Certification, Me.pbox_certification_1, "pbox_certification_1", 10, 38, 40)
-        Posa(Me.grp_Certification, Me.lbl_cert_1, "lbl_cert_1", 55, 38, 235)
+        Posa(Me.grp_Certification, Me.pbox_certification_1, "pbox_certification_1", 10, 36, 40)
+        Posa(Me.grp_Certification, Me.lbl_cert_1, "lbl_cert_1", 55, 36, 235)
         Posa(Me.grp_Certification, Me.pbox_certification_2, "pbox_certification_2", 10, 66, 40)
         Posa(Me.grp_Certification, Me.lbl_cert_2, "lbl_cert_2", 55, 66, 235)
-        Posa(Me.grp_Certification, Me.pbox_certification_3, "pbox_certification_3", 10, 94, 40)
-        Posa(Me.grp_Certification, Me.lbl_cert_3, "lbl_cert_3", 55, 94, 235)
+        Posa(Me.grp_Certification, Me.pbox_certification_3, "pbox_certification_3", 10, 96, 40)
+        Posa(Me.grp_Certification, Me.lbl_cert_3, "lbl_cert_3", 55, 96, 235)
         For Each pb As System.Windows.Forms.PictureBox In New System.Windows.Forms.PictureBox() {Me.pbox_certification_1, Me.pbox_certification_2, Me.pbox_certification_3}
             pb.Height = 26
             pb.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Next
         For Each l As System.Windows.Forms.Label In New System.Windows.Forms.Label() {Me.lbl_cert_1, Me.lbl_cert_2, Me.lbl_cert_3}
-            l.Height = 26
+            l.Height = 28
+            l.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Next
 
         'grp_Conditions: condizioni di funzionamento, riferimento dei polinomi, Panel3 (olio)

@@ -360,6 +360,8 @@ Public Class frmMainScreen
     Private Sub box_Unit_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles box_Unit.SelectedIndexChanged
         If box_Unit.SelectedIndex < 0 Then Exit Sub
         box_Comp_1.SelectedIndex = box_Unit.SelectedIndex
+        ' Il valore lo scrive l'EcoDesign di TecData per l'unità che apre.
+        lbl_SEPR.Text = "SEPR"
         Dim u As AirCondensingUnit = gbUnitàCondensantiAria(box_Unit.SelectedIndex)
         box_fanSpeed.Items.Clear()
         Dim v As Integer = 0
@@ -494,10 +496,13 @@ Public Class frmMainScreen
         Dim conMotore As Boolean = Not Famiglie(gbFamigliaSelezionata, "index").WithMotor OrElse Riga(Of ComboBox)("box_Conn_", n).Items.Count > 0
         Dim vsOk As Boolean = conMotore And (comp.FreqEnable Or comp.SpeedEnable) And (comp.GestioneInverter = 0 Or comp.GestioneInverter = 2)
         Dim fsOk As Boolean = conMotore And comp.GestioneInverter <> 2
-        If Not fsOk And vsOk And udVS.Value = 0 Then udVS.Value = udFS.Value
-        If Not vsOk And fsOk And udFS.Value = 0 Then udFS.Value = udVS.Value
+        Dim fs As Decimal = udFS.Value, vs As Decimal = udVS.Value
+        If Not fsOk And vsOk And vs = 0 Then vs = fs
+        If Not vsOk And fsOk And fs = 0 Then fs = vs
         udFS.Maximum = If(fsOk, 9, 0)
         udVS.Maximum = If(vsOk, 9, 0)
+        udFS.Value = Math.Min(fs, udFS.Maximum)
+        udVS.Value = Math.Min(vs, udVS.Maximum)
         Riga(Of NumericUpDown)("ud_F_", n).Enabled = vsOk
         AggiornaEco(Nothing, Nothing)
     End Sub

@@ -25,6 +25,12 @@ Public Class frm_info
         Name = "frm_info"
     End Sub
 
+    ''' <summary>Senza cella corrente: nessuna evidenza e nessuna freccia sulle intestazioni.</summary>
+    Protected Overrides Sub OnShown(ByVal e As EventArgs)
+        MyBase.OnShown(e)
+        tblPerformanceDetails.CurrentCell = Nothing
+    End Sub
+
     ''' <summary>
     ''' Ogni elemento con le sue unità (valore per unità × FS + × VS, come DefineTotal li somma),
     ''' nelle unità mostrate; un punto fuori dai limiti mostra l'errore invece dei numeri.
@@ -51,22 +57,23 @@ Public Class frm_info
             Next
             Dim unità As Integer = 0
             For i As Integer = 1 To c.CountSingleComp
-                Colonna(i - 1, c(i), c(i).FS, c(i).VS, Errore(c(i)))
+                Colonna(i - 1, c(i), c(i).FS, c(i).VS, c(i).FS + c(i).VS, Errore(c(i)))
                 unità += c(i).FS + c(i).VS
             Next
-            If c.CountSingleComp > 1 Then Colonna(c.CountSingleComp, c.PTotalComp, unità, 0, ErroreTotale(c.PTotalComp))
+            If c.CountSingleComp > 1 Then Colonna(c.CountSingleComp, c.PTotalComp, 1, 0, unità, ErroreTotale(c.PTotalComp))
+            .CurrentCell = Nothing
         End With
     End Sub
 
     ''' <summary>
     ''' La colonna col di p con fs unità a velocità fissa e vs a velocità variabile (il totale ha
-    ''' tutto nei campi _FS). Con un errore le grandezze restano "-" e la nota lo dice; un avviso
-    ''' va nella nota accanto ai numeri.
+    ''' già tutto sommato nei campi _FS: fs 1, vs 0) e il numero di unità mostrato. Con un errore
+    ''' le grandezze restano "-" e la nota lo dice; un avviso va nella nota accanto ai numeri.
     ''' </summary>
-    Private Sub Colonna(ByVal col As Integer, ByVal p As Performance, ByVal fs As Integer, ByVal vs As Integer, ByVal nota As (Testo As String, Blocca As Boolean))
+    Private Sub Colonna(ByVal col As Integer, ByVal p As Performance, ByVal fs As Integer, ByVal vs As Integer, ByVal unità As Integer, ByVal nota As (Testo As String, Blocca As Boolean))
         Dim um() As UnitaMisura = frmMainScreen.gbUM
         Dim v(9) As String
-        v(0) = (fs + vs).ToString
+        v(0) = unità.ToString
         If nota.Blocca Then
             For r As Integer = 1 To 8
                 v(r) = "-"

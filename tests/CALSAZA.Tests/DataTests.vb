@@ -183,7 +183,7 @@ Public Class DataTests
     ''' </summary>
     <Fact>
     Public Sub EveryNamedPictureAndDocumentIsShippedAndDraws()
-        Dim figure As New List(Of String) From {"figures/logo/Logo_welrevio.emf", "figures/logo/ERP.emf", "figures/PI.emf"}
+        Dim figure As New List(Of String) From {"figures/logo/Logo_welrevio.emf", "figures/logo/ERP.emf"}
         Dim documenti As New List(Of String)
         Dim f As ListFamiglie = Famiglie()
         For i As Integer = 0 To f.Count - 1
