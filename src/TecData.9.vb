@@ -135,7 +135,7 @@ Partial Class TecData
 
         ' The ecodesign group prints its own unit and refrigerant heading, so the shared
         ' heading is left out on its pages.
-        If gbIndexGroup <> 5 Then
+        If gbIndexGroup <> 5 Or Not frm_printTech.ck_EcoD.Checked Then
             y += w
 
             If frmMainScreen.gbIsAirCondUnit Then
@@ -605,6 +605,9 @@ Partial Class TecData
                         aggiungiPag = False
 
                     End If
+                Else
+                    aggiungiPag = False
+                End If
 
                     If aggiungiPag = False Then
 
@@ -700,8 +703,6 @@ Partial Class TecData
                         gbIndexPage += 1
 
                     End If
-
-                End If
 
             Else
                 ' Nothing selected, so group 3 follows on this page.
@@ -1062,7 +1063,7 @@ Partial Class TecData
                     ' Moves y past the envelope by pBox_AppEnvelope's height scaled to the
                     ' printable width, using integer division. Example: a 600 × 400 box at
                     ' width 720 → 480.
-                    y += pBox_AppEnvelope.Height * (a_X2 - a_x) \ pBox_AppEnvelope.Width
+                    y = RectEnv.Bottom
 
                 End If
             End If

@@ -1,0 +1,152 @@
+Imports CALSAZA
+Imports System.Drawing.Printing
+
+''' <summary>
+''' J14: the sections ticked in frm_printTech, printed by TecData's PrintDocument1 through a
+''' preview controller (as PrintPreviewDialog renders it), for a compressor and a condensing unit.
+''' </summary>
+Public Class PrintTests
+
+    Private Sub Scegli(ByVal cb As ComboBox, ByVal voce As String)
+        cb.SelectedIndex = cb.Items.IndexOf(voce)
+        Assert.True(cb.SelectedIndex >= 0, voce & " not in " & cb.Name)
+    End Sub
+
+    ''' <summary>Calculates row 1 of the family (or of the unit) and opens its Technical data.</summary>
+    Private Function DatiTecnici(ByVal famiglia As String, Optional ByVal unità As String = Nothing) As TecData
+        Dim f As frmMainScreen = CALSAZA.My.MyProject.Forms.frmMainScreen
+        f.Show()
+        Application.DoEvents()
+        If unità Is Nothing Then
+            Scegli(f.box_Family, famiglia)
+        Else
+            f.opt_Units.Checked = True
+            Scegli(f.box_FamilyUnits, famiglia)
+            Scegli(f.box_Unit, unità)
+        End If
+        f.cmd_Calculate.PerformClick()
+        f.cmd_TecData_1.PerformClick()
+        Application.DoEvents()
+        Return CALSAZA.My.MyProject.Forms.TecData
+    End Function
+
+    ''' <summary>
+    ''' Ticks the given sections in frm_printTech after its Load (which leaves coupling and
+    ''' EcoDesign off where TecData has no such tab) and prints into preview pages; a page
+    ''' counter ends a run that would not stop by itself at 20 pages.
+    ''' </summary>
+    Private Function Pagine(ByVal t As TecData, ByVal ParamArray sezioni() As CheckBox) As Bitmap()
+        Dim pt As frm_printTech = CALSAZA.My.MyProject.Forms.frm_printTech
+        pt.Show()
+        pt.Hide()
+        For Each ck As CheckBox In {pt.ck_tech, pt.ck_sound, pt.ck_coup, pt.ck_lim, pt.ck_dim, pt.ck_PI, pt.ck_char, pt.ck_perf, pt.ck_EcoD}
+            ck.Checked = ck.Enabled AndAlso sezioni.Contains(ck)
+        Next
+        Dim n As Integer = 0
+        Dim limite As PrintPageEventHandler = Sub(s, e)
+                                                  n += 1
+                                                  If n >= 20 Then e.HasMorePages = False
+                                              End Sub
+        AddHandler t.PrintDocument1.PrintPage, limite
+        Dim pc As New PreviewPrintController
+        t.PrintDocument1.PrintController = pc
+        Try
+            t.PrintDocument1.Print()
+        Finally
+            RemoveHandler t.PrintDocument1.PrintPage, limite
+        End Try
+        Return pc.GetPreviewPageInfo.Select(Function(p) New Bitmap(p.Image)).ToArray
+    End Function
+
+    ''' <summary>True when black text is drawn inside r of the page (the blue bars are lighter).</summary>
+    Private Function Scritto(ByVal pagina As Bitmap, ByVal r As Rectangle) As Boolean
+        For y As Integer = r.Top To r.Bottom - 1 Step 2
+            For x As Integer = r.Left To r.Right - 1 Step 2
+                If pagina.GetPixel(x, y).GetBrightness < 0.3 Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    ' The model line of the page heading, under the version line.
+    Private ReadOnly Intestazione As New Rectangle(70, 150, 200, 20)
+
+    Private Sub Chiudi()
+        With CALSAZA.My.MyProject.Forms
+            .TecData = Nothing
+            .frm_info = Nothing
+            .frm_printTech = Nothing
+            .frmMainScreen = Nothing
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub CompressorPrintsOnePagePerChosenGroup()
+        Try
+            Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
+            With CALSAZA.My.MyProject.Forms.frm_printTech
+                ' Technical data, sound and envelope share page 1; then dimensions, P&I and the
+                ' characteristics with the EN 12900 coefficients.
+                Assert.Equal(4, Pagine(t, .ck_tech, .ck_sound, .ck_lim, .ck_dim, .ck_PI, .ck_char).Length)
+                Assert.Equal(2, Pagine(t, .ck_PI, .ck_char).Length)
+            End With
+        Finally
+            Chiudi()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The default Calc Table (12 Te × 9 Tc = 108 rows, as columns) runs over three pages of at
+    ''' most 47 rows after the characteristics page; every page carries the model heading, also
+    ''' the first performance page, which starts where the (skipped) EcoDesign group would.
+    ''' </summary>
+    <Fact>
+    Public Sub LongPerformanceTableContinuesOnFurtherPages()
+        Try
+            Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
+            t.cmd_Calc.PerformClick()
+            Assert.Equal(108, t.tblPerformanceDetails.RowCount)
+            Dim pt As frm_printTech = CALSAZA.My.MyProject.Forms.frm_printTech
+            Dim p() As Bitmap = Pagine(t, pt.ck_char, pt.ck_perf)
+            Assert.Equal(4, p.Length)
+            Assert.All(p, Sub(pagina) Assert.True(Scritto(pagina, Intestazione)))
+        Finally
+            Chiudi()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A condensing unit prints its envelope with the characteristics below it on one page,
+    ''' then the EcoDesign page.
+    ''' </summary>
+    <Fact>
+    Public Sub CondensingUnitPrintsCharacteristicsUnderItsEnvelope()
+        Try
+            Dim t As TecData = DatiTecnici("Condensing units EWA (EC fans)", "EWA 15-4E")
+            Dim pt As frm_printTech = CALSAZA.My.MyProject.Forms.frm_printTech
+            Dim p() As Bitmap = Pagine(t, pt.ck_lim, pt.ck_char, pt.ck_EcoD)
+            Assert.Equal(2, p.Length)
+            ' The coefficient table, between the envelope and the footer.
+            Assert.True(Scritto(p(0), New Rectangle(70, 800, 680, 200)))
+        Finally
+            Chiudi()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A drawing taller than wide gets a page of its own and its legend goes on the next page;
+    ''' then the print ends.
+    ''' </summary>
+    <Fact>
+    Public Sub TallDrawingPutsItsLegendOnTheNextPage()
+        Try
+            Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
+            t.ImgHigh = New Bitmap(100, 200)
+            Dim p() As Bitmap = Pagine(t, CALSAZA.My.MyProject.Forms.frm_printTech.ck_dim)
+            Assert.Equal(2, p.Length)
+            Assert.True(Scritto(p(1), New Rectangle(70, 240, 680, 60)))
+        Finally
+            Chiudi()
+        End Try
+    End Sub
+End Class
