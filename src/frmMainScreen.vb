@@ -273,8 +273,11 @@ Public Class frmMainScreen
         End If
 
         ' Il ciclo transcritico vale solo per i compressori R744 di tipo "TK".
-        box_SkTk.Enabled = Compressori.Count > 0 AndAlso Compressori(0, "index").Type = "TK" AndAlso Not gbIsAirCondUnit
-        If Not box_SkTk.Enabled Then box_SkTk.SelectedIndex = 0
+        ' TecData legge il selettore nascosto come "Tc in ordinata" nel grafico dei limiti.
+        Dim tk As Boolean = Compressori.Count > 0 AndAlso Compressori(0, "index").Type = "TK" AndAlso Not gbIsAirCondUnit
+        box_SkTk.Visible = tk
+        lbl_SkTk.Visible = tk
+        If Not tk Then box_SkTk.SelectedIndex = 0
 
         RiempiRighe()
     End Sub
@@ -319,7 +322,8 @@ Public Class frmMainScreen
         ud_Tc.Visible = Not gbIsAirCondUnit
         If gbIsAirCondUnit Then
             box_SkTk.SelectedIndex = 0
-            box_SkTk.Enabled = False
+            box_SkTk.Visible = False
+            lbl_SkTk.Visible = False
             box_FamilyUnits_SelectedIndexChanged(box_FamilyUnits, EventArgs.Empty)
         Else
             EcoDesignCert = Welrevio.ErpCertification.None
@@ -533,7 +537,7 @@ Public Class frmMainScreen
         Else
             lbl_Tc.Text = gbDizionario.Desc2(144) & " [" & gbUM(5).Unità & "]"
             If Not xCaricamento Then
-                ud_Tc.Value = CDec(gbUM(5).CustomUM(If(box_SkTk.Enabled, 25, 45)))
+                ud_Tc.Value = CDec(gbUM(5).CustomUM(If(Compressori.Count > 0 AndAlso Compressori(0, "index").Type = "TK", 25, 45)))
                 ud_SC.Value = 0
                 box_SC.SelectedIndex = 0
             End If

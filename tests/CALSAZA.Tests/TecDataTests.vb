@@ -112,6 +112,10 @@ Public Class TecDataTests
             f.Compressori(0, "index").CalcLimEstremi(TeMin, TeMax, TcMin, TcMax)
             Assert.Equal(CDec(TeMin), t.ud_TeStart.Value)
             Assert.Equal(CDec(TcMax), t.ud_TcEnd.Value)
+            ' The selected point of a subcritical compressor is drawn on the Te/Tc envelope.
+            t.tabInfo.SelectedTab = t.tabAppEnvelope
+            Dim b As Bitmap = Dipinto(t.pBox_AppEnvelope)
+            Assert.True(Pixel(b, Color.Red, New Rectangle(0, 0, b.Width, b.Height)) > 20)
         Finally
             Chiudi()
         End Try
