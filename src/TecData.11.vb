@@ -100,7 +100,7 @@ Partial Public Class TecData
                 For Each te As Decimal In listaTe
                     AggiungiColonna(te.ToString("0.##"))
                 Next
-                If listaTe.Count > 0 And listaTc.Count > 0 Then
+                If listaTe.Count > 0 And listaTc.Count > 0 And uscite.Count > 0 Then
                     For Each n As Integer In uscite
                         Dim r As Integer = .Rows.Add()
                         For k As Integer = 0 To .ColumnCount - 1
@@ -407,12 +407,16 @@ Partial Public Class TecData
             lbl_EcoDRef.Text = .gbDizionario.Desc2(44) & ": " & .box_Refrigerant.SelectedItem
             .lbl_SEPR.Text = "SEPR = " & If(sepr(0) <> "-", sepr(0), sepr(1))
 
+            ' Row 0 and the title rows, in bold, stand for the column headings.
             tblEcodesign.Columns.Clear()
+            tblEcodesign.ColumnHeadersVisible = False
             For k As Integer = 0 To 4
                 tblEcodesign.Columns.Add("col" & k, "")
                 tblEcodesign.Columns(k).SortMode = DataGridViewColumnSortMode.NotSortable
             Next
+            tblEcodesign.Columns(0).FillWeight = 300
             RigaEco(.gbDizionario(717), .gbDizionario(716), .gbDizionario(714), "", .gbDizionario(715))
+            Grassetto()
             RigaEco(.gbDizionario.Desc2(143), "Te", "-10", "-35", "°C")
             If cinque Then
                 RigaEco(.gbDizionario.Desc2(72), "PA", ValoreEco(dentro(0, 0), P(0, 0)), ValoreEco(dentro(1, 0), P(1, 0)), "kW")
@@ -424,6 +428,7 @@ Partial Public Class TecData
                 Dim k As Integer = punti(i)
                 RigaEco()
                 RigaEco(.gbDizionario(If(k = 0 Or k = 4, 709, 710)) & " " & TambEco(k) & "°C (" & .gbDizionario(711) & " " & nomi(i) & ")")
+                Grassetto()
                 RigaEco(.gbDizionario.Desc2(72), "P" & nomi(i), ValoreEco(dentro(0, k), P(0, k)), ValoreEco(dentro(1, k), P(1, k)), "kW")
                 RigaEco(.gbDizionario.Desc2(75), "D" & nomi(i), ValoreEco(dentro(0, k), D(0, k)), ValoreEco(dentro(1, k), D(1, k)), "kW")
                 RigaEco(.gbDizionario.Desc2(78), "COP" & nomi(i), ValoreEco(dentro(0, k), P(0, k) / D(0, k)), ValoreEco(dentro(1, k), P(1, k) / D(1, k)), "-")
@@ -431,6 +436,7 @@ Partial Public Class TecData
             ' Other items: the values are those the print writes in the middle cell.
             RigaEco()
             RigaEco(.gbDizionario(702))
+            Grassetto()
             RigaEco(.gbDizionario.Desc2(703), "", .gbDizionario(719), "", "-")
             If cinque Then RigaEco(.gbDizionario.Desc2(704), "Cdc", "0.25", "", "-")
             Select Case .gbFamiglieUnità(.box_FamilyUnits.SelectedIndex).Key
@@ -460,6 +466,10 @@ Partial Public Class TecData
         For k As Integer = 0 To 4
             tblEcodesign.Item(k, r).Value = If(k < testi.Length, testi(k), "")
         Next
+    End Sub
+
+    Private Sub Grassetto()
+        tblEcodesign.Rows(tblEcodesign.RowCount - 1).DefaultCellStyle.Font = New Font(tblEcodesign.Font, FontStyle.Bold)
     End Sub
 
 #End Region

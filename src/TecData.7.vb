@@ -281,6 +281,9 @@ Partial Public Class TecData
             ' same document the preview renders.
             Me.PrintDialog1.Document = Me.PrintDocument1
             If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                ' Mono's PrintDialog leaves its status-dialog controller on the document, and the
+                ' preview then shows no pages.
+                Me.PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
                 Me.PrintPreviewDialog1.Document = Me.PrintDocument1
                 Me.PrintPreviewDialog1.ShowDialog()
             End If

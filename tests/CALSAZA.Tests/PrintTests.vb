@@ -149,4 +149,49 @@ Public Class PrintTests
             Chiudi()
         End Try
     End Sub
+    ''' <summary>
+    ''' Print as the user goes through it: frm_printTech (P&amp;I and characteristics ticked), the
+    ''' print dialog, then the preview, which shows the two pages.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintButtonPreviewsTheChosenSections()
+        Try
+            Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
+            Dim pagine As Integer = 0
+            Dim anteprima As Bitmap = Nothing
+            Dim giri As Integer = 0
+            AddHandler t.PrintDocument1.PrintPage, Sub(s, e) pagine += 1
+            ' Each dialog is confirmed as it opens; the preview is captured and closed.
+            Dim timer As New Timer With {.Interval = 300}
+            AddHandler timer.Tick, Sub()
+                                       giri += 1
+                                       Dim pt As frm_printTech = Application.OpenForms.OfType(Of frm_printTech).FirstOrDefault
+                                       Dim dialogo As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal)
+                                       If pt IsNot Nothing AndAlso pt.Visible Then
+                                           For Each ck As CheckBox In {pt.ck_tech, pt.ck_sound, pt.ck_coup, pt.ck_lim, pt.ck_dim, pt.ck_perf, pt.ck_EcoD}
+                                               ck.Checked = False
+                                           Next
+                                           pt.cmd_OK.PerformClick()
+                                       ElseIf t.PrintPreviewDialog1.Visible Then
+                                           Dim c As Control = t.PrintPreviewDialog1.PrintPreviewControl
+                                           anteprima = New Bitmap(c.Width, c.Height)
+                                           c.DrawToBitmap(anteprima, New Rectangle(0, 0, c.Width, c.Height))
+                                           t.PrintPreviewDialog1.Close()
+                                       ElseIf dialogo IsNot Nothing AndAlso giri < 50 Then
+                                           dialogo.AcceptButton.PerformClick()
+                                       ElseIf dialogo IsNot Nothing Then
+                                           dialogo.Close()
+                                       End If
+                                   End Sub
+            timer.Start()
+            t.cmd_print.PerformClick()
+            timer.Stop()
+            Assert.Equal(2, pagine)
+            Assert.NotNull(anteprima)
+            ' The pages are white on the preview's grey background.
+            Assert.Contains(Enumerable.Range(0, anteprima.Height \ 2), Function(y) anteprima.GetPixel(anteprima.Width \ 2, 2 * y).GetBrightness > 0.95)
+        Finally
+            Chiudi()
+        End Try
+    End Sub
 End Class
