@@ -320,10 +320,10 @@ Partial Public Class TecData
 
     ' Regulation (EU) 2015/1095, condensing units. Rated at evaporating temperature -10 °C (medium
     ' temperature, MT) or -35 °C (low temperature, LT), ambient 32 °C, suction gas temperature 20 °C,
-    ' subcooling 3 K, the fans at the unit's rated speed: velRatedKey 4, 3, 2, 1 is fan speed 1 (the
-    ' fastest), 2, 3, 4 of box_fanSpeed, as the EC signal 10 − 2·(4 − velRatedKey) V. Ambient temperatures of
-    ' rating points A, B, C, D and of point 3 (full load at 43 °C); the small units (below) declare
-    ' A, 2 (25 °C) and 3 instead.
+    ' subcooling 3 K, the fans at the unit's rated speed: velRatedKey 4, 3, 2, 1 is fan speed 1
+    ' (the fastest), 2, 3, 4 of box_fanSpeed, as the EC signal 10 − 2·(4 − velRatedKey) V.
+    ' Ambient temperatures of rating points A, B, C, D and of point 3 (full load at 43 °C); the
+    ' small units (below) declare A, 2 (25 °C) and 3 instead.
     Private Shared ReadOnly TambEco() As Double = {32, 25, 15, 5, 43}
     ' SEPR (seasonal energy performance ratio) = annual refrigeration demand / annual electricity:
     '   SEPR = Σ h_j·Pc_j / Σ (h_j·Pc_j / COPPL_j),  j = A, B, C, D
@@ -357,7 +357,6 @@ Partial Public Class TecData
             For k As Integer = 0 To 4
                 Dim c As New Performance
                 AcquisizioneDatiSelezione(frmMainScreen.gNumeroCompressore, c)
-                c.ErrorCode = ""
                 c.Te = Te(a)
                 c.Ta = TambEco(k)
                 c.UA_Cond = UA
@@ -486,8 +485,6 @@ Partial Public Class TecData
         Else
             AcquisizioneDatiAlContorno(c)
         End If
-        ' AcquisizioneDatiSelezione copies the error of the main screen's point, not of this one.
-        c.ErrorCode = ""
         Return c
     End Function
 
