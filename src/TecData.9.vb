@@ -1060,9 +1060,7 @@ Partial Class TecData
                     Next
 
                     y += w
-                    ' Moves y past the envelope by pBox_AppEnvelope's height scaled to the
-                    ' printable width, using integer division. Example: a 600 × 400 box at
-                    ' width 720 → 480.
+                    ' Moves y to the bottom of the printed envelope.
                     y = RectEnv.Bottom
 
                 End If
