@@ -1,19 +1,16 @@
 Imports CALSAZA
 
 Public Class DataTests
-    Private Shared ReadOnly Cartella As String = IO.Path.GetDirectoryName(GetType(CALSAZA.Compressor).Assembly.Location)
-    Private Shared ReadOnly DB As String = Cartella & "/DB/"
-
-    Private Shared Function Famiglie() As ListFamiglie
-        Dim f As New ListFamiglie
-        f.Carica(DB)
-        Return f
-    End Function
-
-    Private Shared Function Compressori(ByVal key As Integer) As ListWelrevioCompressors
-        Dim c As New ListWelrevioCompressors
-        c.Carica(DB, Famiglie()(key, "key"))
-        Return c
+    ''' <summary>Every compressor of the sample data, with its family.</summary>
+    Private Shared Iterator Function OgniCompressore() As IEnumerable(Of (fam As Famiglia, k As Compressor))
+        Dim f As ListFamiglie = Famiglie()
+        For i As Integer = 0 To f.Count - 1
+            Dim lista As New ListWelrevioCompressors
+            lista.Carica(DB, f(i, "index"))
+            For j As Integer = 0 To lista.Count - 1
+                Yield (f(i, "index"), lista(j, "index"))
+            Next
+        Next
     End Function
 
     <Fact>
@@ -42,34 +39,25 @@ Public Class DataTests
     ''' </summary>
     <Fact>
     Public Sub PolynomialsArePhysicalInsideEachEnvelope()
-        Dim f As ListFamiglie = Famiglie()
-        For i As Integer = 0 To f.Count - 1
-            Dim lista As New ListWelrevioCompressors
-            lista.Carica(DB, f(i, "index"))
-            For j As Integer = 0 To lista.Count - 1
-                Dim k As Compressor = lista(j, "index")
-                Dim teMin, teMax, tcMin, tcMax As Double
-                k.CalcLimEstremi(teMin, teMax, tcMin, tcMax)
-                ' a point well inside: the middle of the Te range, a third of the Tc range
-                Dim s As Double = (teMin + teMax) / 2, d As Double = tcMin + (tcMax - tcMin) / 3
-                For Each r As String In f(i, "index").Refrigeranti
-                    For Each eco As Boolean In If(k.HasEco, {False, True}, {False})
-                        Dim q() As Double = k.Coefficienti(r, 0, eco), p() As Double = k.Coefficienti(r, 1, eco)
-                        Dim testo As String = k.CName & " " & r & " eco " & eco
-                        Assert.True(EN12900(q, s, d) > 0 AndAlso EN12900(p, s, d) > 0, testo)
-                        Assert.True(EN12900(q, s + 2, d) > EN12900(q, s, d), testo)
-                        Assert.True(EN12900(p, s, d + 2) > EN12900(p, s, d), testo)
-                        If k.Type = "SK" Then Assert.True(EN12900(q, s, d + 2) < EN12900(q, s, d), testo)
-                        Assert.True(EN12900(k.Coefficienti(r, 3, eco), s, d) > 0, testo)
-                    Next
+        For Each x In OgniCompressore()
+            Dim k As Compressor = x.k
+            Dim teMin, teMax, tcMin, tcMax As Double
+            k.CalcLimEstremi(teMin, teMax, tcMin, tcMax)
+            ' a point well inside: the middle of the Te range, a third of the Tc range
+            Dim s As Double = (teMin + teMax) / 2, d As Double = tcMin + (tcMax - tcMin) / 3
+            For Each r As String In x.fam.Refrigeranti
+                For Each eco As Boolean In If(k.HasEco, {False, True}, {False})
+                    Dim q() As Double = k.Coefficienti(r, 0, eco), p() As Double = k.Coefficienti(r, 1, eco)
+                    Dim testo As String = k.CName & " " & r & " eco " & eco
+                    Assert.True(EN12900(q, s, d) > 0 AndAlso EN12900(p, s, d) > 0, testo)
+                    Assert.True(EN12900(q, s + 2, d) > EN12900(q, s, d), testo)
+                    Assert.True(EN12900(p, s, d + 2) > EN12900(p, s, d), testo)
+                    If k.Type = "SK" Then Assert.True(EN12900(q, s, d + 2) < EN12900(q, s, d), testo)
+                    Assert.True(EN12900(k.Coefficienti(r, 3, eco), s, d) > 0, testo)
                 Next
             Next
         Next
     End Sub
-
-    Private Shared Function EN12900(ByVal c() As Double, ByVal s As Double, ByVal d As Double) As Double
-        Return c(0) + c(1) * s + c(2) * d + c(3) * s * s + c(4) * s * d + c(5) * d * d + c(6) * s ^ 3 + c(7) * d * s * s + c(8) * s * d * d + c(9) * d ^ 3
-    End Function
 
     <Fact>
     Public Sub CalcLimEstremiTakesTheEcoEnvelopeTooAndSkipsUnusedSlots()
@@ -118,30 +106,25 @@ Public Class DataTests
     ''' </summary>
     <Fact>
     Public Sub EverySheetHoldsAValueForEachLegendCode()
-        Dim f As ListFamiglie = Famiglie()
-        For i As Integer = 0 To f.Count - 1
-            Dim lista As New ListWelrevioCompressors
-            lista.Carica(DB, f(i, "index"))
-            For j As Integer = 0 To lista.Count - 1
-                Dim bs As New TechnicalData
-                bs.CreateData(DB, lista(j, "index").Key, f(i, "index").table)
-                Assert.True(bs.LegendCount > 0, lista(j, "index").CName)
-                Dim par As Integer = 14, att As Integer = 0
-                For Each d As String In bs.LegendDesc
-                    If Asc(d.First) >= 65 And Asc(d.First) <= 78 And (d.Length < 3 Or d.Last = ")") And d <> "DL" Then
-                        If d.Length = 1 Then
-                            Assert.True(bs(Asc(d) - 65) > 0, lista(j, "index").CName & " " & d)
-                        Else
-                            Do While bs(par) = 0 AndAlso par < 40 : par += 1 : Loop
-                            Assert.True(par < 40, lista(j, "index").CName & " " & d)
-                            par += 1
-                        End If
+        For Each x In OgniCompressore()
+            Dim bs As New TechnicalData
+            bs.CreateData(DB, x.k.Key, x.fam.table)
+            Assert.True(bs.LegendCount > 0, x.k.CName)
+            Dim par As Integer = 14, att As Integer = 0
+            For Each d As String In bs.LegendDesc
+                If Asc(d.First) >= 65 And Asc(d.First) <= 78 And (d.Length < 3 Or d.Last = ")") And d <> "DL" Then
+                    If d.Length = 1 Then
+                        Assert.True(bs(Asc(d) - 65) > 0, x.k.CName & " " & d)
                     Else
-                        Do While bs.Drawing_Attacchi(att) = "" : att += 1 : Loop
-                        Assert.NotEqual("-", bs.Drawing_Attacchi(att))
-                        att += 1
+                        Do While bs(par) = 0 AndAlso par < 40 : par += 1 : Loop
+                        Assert.True(par < 40, x.k.CName & " " & d)
+                        par += 1
                     End If
-                Next
+                Else
+                    Do While bs.Drawing_Attacchi(att) = "" : att += 1 : Loop
+                    Assert.NotEqual("-", bs.Drawing_Attacchi(att))
+                    att += 1
+                End If
             Next
         Next
     End Sub
@@ -185,22 +168,17 @@ Public Class DataTests
     Public Sub EveryNamedPictureAndDocumentIsShippedAndDraws()
         Dim figure As New List(Of String) From {"figures/logo/Logo_welrevio.emf", "figures/logo/ERP.emf"}
         Dim documenti As New List(Of String)
-        Dim f As ListFamiglie = Famiglie()
-        For i As Integer = 0 To f.Count - 1
-            Dim lista As New ListWelrevioCompressors
-            lista.Carica(DB, f(i, "index"))
-            For j As Integer = 0 To lista.Count - 1
-                Dim k As Compressor = lista(j, "index")
-                Dim bs As New TechnicalData
-                bs.CreateData(DB, k.Key, f(i, "index").table)
-                figure.Add("figures/Drawing/" & bs.Drawing2D)
-                If f(i, "index").Key = 120 Then figure.Add("figures/Drawing/" & bs.Drawing2D.Replace(".emf", "_ECO.emf"))
-                For Each s As String In f(i, "index").Alimentazioni
-                    For Each c As String In k.MotorConnections(s)
-                        k.MotorCk(s & "/" & c)
-                        figure.Add("figures/elcon/" & k.ConnectionDraw)
-                        documenti.Add("doc/" & k.ConnectionPDF)
-                    Next
+        For Each x In OgniCompressore()
+            Dim k As Compressor = x.k
+            Dim bs As New TechnicalData
+            bs.CreateData(DB, k.Key, x.fam.table)
+            figure.Add("figures/Drawing/" & bs.Drawing2D)
+            If x.fam.Key = 120 Then figure.Add("figures/Drawing/" & bs.Drawing2D.Replace(".emf", "_ECO.emf"))
+            For Each s As String In x.fam.Alimentazioni
+                For Each c As String In k.MotorConnections(s)
+                    k.MotorCk(s & "/" & c)
+                    figure.Add("figures/elcon/" & k.ConnectionDraw)
+                    documenti.Add("doc/" & k.ConnectionPDF)
                 Next
             Next
         Next

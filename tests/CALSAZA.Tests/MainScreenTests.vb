@@ -7,26 +7,6 @@ Imports CALSAZA
 ''' </summary>
 Public Class MainScreenTests
 
-    Private Function Apri() As frmMainScreen
-        Dim f As frmMainScreen = CALSAZA.My.MyProject.Forms.frmMainScreen
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Sub Chiudi()
-        With CALSAZA.My.MyProject.Forms
-            .TecData = Nothing
-            .frm_info = Nothing
-            .frmMainScreen = Nothing
-        End With
-    End Sub
-
-    Private Sub Scegli(ByVal cb As ComboBox, ByVal voce As String)
-        cb.SelectedIndex = cb.Items.IndexOf(voce)
-        Assert.True(cb.SelectedIndex >= 0, voce & " not in " & cb.Name)
-    End Sub
-
     Private Function Info() As DataGridView
         Return CALSAZA.My.MyProject.Forms.frm_info.tblPerformanceDetails
     End Function
@@ -34,8 +14,7 @@ Public Class MainScreenTests
     <Fact>
     Public Sub CalculateOneRowShowsOneColumn()
         Try
-            Dim f As frmMainScreen = Apri()
-            Scegli(f.box_Family, "Semi-hermetic reciprocating SH")
+            Dim f As frmMainScreen = Schermata("Semi-hermetic reciprocating SH")
             Scegli(f.box_Comp_1, "B4-15.2Y")
             Assert.Equal(1D, f.ud_FS_1.Value)
             Assert.Equal(0D, f.ud_FS_2.Value + f.ud_VS_2.Value)
@@ -60,8 +39,7 @@ Public Class MainScreenTests
     <Fact>
     Public Sub CalculateTwoRowsKeepsTheUnitCountsAndAddsTheTotal()
         Try
-            Dim f As frmMainScreen = Apri()
-            Scegli(f.box_Family, "Semi-hermetic inverter FI")
+            Dim f As frmMainScreen = Schermata("Semi-hermetic inverter FI")
             Scegli(f.box_Comp_1, "C4-20.2F")
             f.ud_FS_1.Value = 2
             Scegli(f.box_Comp_2, "W6-35.2F")
@@ -96,8 +74,7 @@ Public Class MainScreenTests
     <Fact>
     Public Sub SixtyHertzSupplyGivesTheUlCodeOnce()
         Try
-            Dim f As frmMainScreen = Apri()
-            Scegli(f.box_Family, "Semi-hermetic reciprocating SH")
+            Dim f As frmMainScreen = Schermata("Semi-hermetic reciprocating SH")
             Scegli(f.box_powerSup, "60 Hz")
             Scegli(f.box_pSupDisp, "460/3/60")
             Assert.Equal("60 Hz", f.gbUM(16).Unità)
@@ -115,8 +92,7 @@ Public Class MainScreenTests
     <Fact>
     Public Sub OutOfEnvelopePointShowsItsErrorAndEmptyRowsCannotCalculate()
         Try
-            Dim f As frmMainScreen = Apri()
-            Scegli(f.box_Family, "Semi-hermetic reciprocating SH")
+            Dim f As frmMainScreen = Schermata("Semi-hermetic reciprocating SH")
             f.ud_Te.Value = 30
             f.cmd_Calculate.PerformClick()
             Assert.Equal("10", f.Ciclo(1).ErrorCode)
@@ -136,7 +112,7 @@ Public Class MainScreenTests
     <Fact>
     Public Sub UnitModeCalculatesTheUnitFromTheAmbient()
         Try
-            Dim f As frmMainScreen = Apri()
+            Dim f As frmMainScreen = Schermata()
             f.opt_Units.Checked = True
             Assert.True(f.gbIsAirCondUnit)
             Scegli(f.box_FamilyUnits, "Condensing units EWA (EC fans)")
@@ -166,8 +142,7 @@ Public Class MainScreenTests
     <Fact>
     Public Sub TechnicalDataOpensForTheRow()
         Try
-            Dim f As frmMainScreen = Apri()
-            Scegli(f.box_Family, "Semi-hermetic reciprocating SH")
+            Dim f As frmMainScreen = Schermata("Semi-hermetic reciprocating SH")
             Scegli(f.box_Comp_2, "S6-30.2Y")
             f.ud_FS_2.Value = 1
             f.cmd_Calculate.PerformClick()

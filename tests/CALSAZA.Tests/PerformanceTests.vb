@@ -1,17 +1,6 @@
 Imports CALSAZA
 
 Public Class PerformanceTests
-    Private Shared ReadOnly DB As String = IO.Path.GetDirectoryName(GetType(CALSAZA.Compressor).Assembly.Location) & "/DB/"
-
-    ''' <summary>The compressors of a family of the sample data, by family key.</summary>
-    Private Shared Function Famiglia(ByVal key As Integer) As ListWelrevioCompressors
-        Dim f As New ListFamiglie
-        f.Carica(DB)
-        Dim c As New ListWelrevioCompressors
-        c.Carica(DB, f(key, "key"))
-        Return c
-    End Function
-
     ''' <summary>An entry at (Te, Tc) with 10 K suction superheat, 5 K of it in the evaporator.</summary>
     Private Shared Function Entrata(ByVal ref As String, ByVal Te As Double, ByVal Tc As Double) As Performance
         Return New Performance With {.Refrigerant = ref, .Te = Te, .Tc = Tc, .OH = 10, .EvOH = 5, .SC = 0,
@@ -30,9 +19,19 @@ Public Class PerformanceTests
         f.contaCompName = nomi
     End Sub
 
+    ''' <summary>A new entry of ciclo at Te -10, Tc 40 with 10 K suction superheat, 5 K of it in the evaporator.</summary>
+    Private Shared Function Voce(ByVal ciclo As PerformanceTOT, ByVal ref As String, ByVal nome As String, ByVal motore As String) As Performance
+        ciclo.AddSingleComp()
+        Dim p As Performance = ciclo(ciclo.CountSingleComp)
+        p.Refrigerant = ref : p.Te = -10 : p.Tc = 40 : p.OH = 10 : p.EvOH = 5 : p.OilMaxTemp = 140
+        p.CName = nome
+        p.MotorDescription = motore
+        Return p
+    End Function
+
     <Fact>
     Public Sub InsideTheEnvelopeGivesFiguresOutsideGivesError10()
-        Dim k As Compressor = Famiglia(110)(1101, "key")
+        Dim k As Compressor = Compressori(110)(1101, "key")
         Dim p As Performance = Entrata("R404A", -10, 40)
         p.Calcola(k)
         Assert.Equal("", p.ErrorCode)
@@ -66,7 +65,7 @@ Public Class PerformanceTests
 
     <Fact>
     Public Sub SuperheatAndSubcoolingMoveCapacityAsPhysicsSays()
-        Dim k As Compressor = Famiglia(110)(1101, "key")
+        Dim k As Compressor = Compressori(110)(1101, "key")
         Dim p As Performance = Entrata("R404A", -10, 40)
         p.Calcola(k)
         Dim m10 As Double = p.MassFlow_Asp_FS, rho10 As Double = p.RefrigerantDensity
@@ -106,7 +105,7 @@ Public Class PerformanceTests
 
     <Fact>
     Public Sub VariableSpeedUnitsRunAtTheirFrequencyAndFixedSpeedAtTheMains()
-        Dim k As Compressor = Famiglia(166)(1661, "key")
+        Dim k As Compressor = Compressori(166)(1661, "key")
         Dim p As Performance = Entrata("R134a", -10, 40)
         p.MotorDescription = "400/3/50/DOL"
         p.FS = 0
@@ -131,7 +130,7 @@ Public Class PerformanceTests
 
     <Fact>
     Public Sub EconomizerInjectsAtTheIntermediatePressure()
-        Dim k As Compressor = Famiglia(120)(1201, "key")
+        Dim k As Compressor = Compressori(120)(1201, "key")
         Dim p As Performance = Entrata("R404A", -30, 35)
         p.Calcola(k)
         Assert.Equal(0, p.MassFlow_Inj_FS)
@@ -162,7 +161,7 @@ Public Class PerformanceTests
 
     <Fact>
     Public Sub CalcTdisInvertsTheDischargeEnthalpyAndTheOilCoolerCapsIt()
-        Dim k As Compressor = Famiglia(110)(1101, "key")
+        Dim k As Compressor = Compressori(110)(1101, "key")
         Dim p As Performance = Entrata("R404A", -10, 40)
         p.Calcola(k)
         Assert.Equal(p.Tdis_FS, p.CalcTdis(p("2FS").H), 3)
@@ -189,7 +188,7 @@ Public Class PerformanceTests
 
     <Fact>
     Public Sub TranscriticalRunsOnTheGasCoolerPressure()
-        Dim k As Compressor = Famiglia(190)(1901, "key")
+        Dim k As Compressor = Compressori(190)(1901, "key")
         Dim p As New Performance With {.Refrigerant = "R744", .Te = -10, .TransMode = 1, .Pgc = 90, .TgcOut = 35,
                                        .OH = 10, .EvOH = 5, .FS = 1, .OilMaxTemp = 160}
         p.Calcola(k)
@@ -207,7 +206,7 @@ Public Class PerformanceTests
 
     <Fact>
     Public Sub AirCooledUnitCondensesWhereHeatRejectionMeetsTheCondenser()
-        Dim k As Compressor = Famiglia(110)(1101, "key")
+        Dim k As Compressor = Compressori(110)(1101, "key")
         Dim p As Performance = Entrata("R404A", -10, 0)
         p.Ta = 30
         p.UA_Cond = 1500
@@ -219,14 +218,10 @@ Public Class PerformanceTests
 
     <Fact>
     Public Sub DefineTotalOfThreeEqualUnits()
-        Dim fam As ListWelrevioCompressors = Famiglia(110)
+        Dim fam As ListWelrevioCompressors = Compressori(110)
         SchermataPrincipale(fam, 1)
         Dim ciclo As New PerformanceTOT
-        ciclo.AddSingleComp()
-        Dim p As Performance = ciclo(1)
-        p.Refrigerant = "R404A" : p.Te = -10 : p.Tc = 40 : p.OH = 10 : p.EvOH = 5 : p.OilMaxTemp = 140
-        p.CName = "B4-15.2Y"
-        p.MotorDescription = "400/3/50/DOL-STAR"
+        Dim p As Performance = Voce(ciclo, "R404A", "B4-15.2Y", "400/3/50/DOL-STAR")
         p.FS = 3
         p.Calcola(fam(1101, "key"))
         ciclo.DefineTotal()
@@ -244,19 +239,13 @@ Public Class PerformanceTests
 
     <Fact>
     Public Sub DefineTotalOfTwoEntriesAtDifferentFrequencies()
-        Dim fam As ListWelrevioCompressors = Famiglia(166)
+        Dim fam As ListWelrevioCompressors = Compressori(166)
         SchermataPrincipale(fam, 2)
         Dim ciclo As New PerformanceTOT
-        ciclo.AddSingleComp()
-        ciclo.AddSingleComp()
-        For i As Integer = 1 To 2
-            With ciclo(i)
-                .Refrigerant = "R134a" : .Te = -10 : .Tc = 40 : .OH = 10 : .EvOH = 5 : .OilMaxTemp = 140
-                .MotorDescription = "400/3/50/DOL"
-            End With
-        Next
-        ciclo(1).CName = "C4-20.2F" : ciclo(1).FS = 1
-        ciclo(2).CName = "W6-35.2F" : ciclo(2).VS = 1 : ciclo(2).Frequency = 70
+        Voce(ciclo, "R134a", "C4-20.2F", "400/3/50/DOL").FS = 1
+        With Voce(ciclo, "R134a", "W6-35.2F", "400/3/50/DOL")
+            .VS = 1 : .Frequency = 70
+        End With
         ciclo(1).Calcola(fam(1661, "key"))
         ciclo(2).Calcola(fam(1662, "key"))
         ciclo.DefineTotal()
@@ -276,15 +265,12 @@ Public Class PerformanceTests
 
     <Fact>
     Public Sub UlSuffixOfA460VoltDolUlMotor()
-        Dim fam As ListWelrevioCompressors = Famiglia(110)
+        Dim fam As ListWelrevioCompressors = Compressori(110)
         SchermataPrincipale(fam, 2)
         Dim ciclo As New PerformanceTOT
         For Each nome As String In {"B4-15.2Y", "S6-30.2Y"}
-            ciclo.AddSingleComp()
-            With ciclo(ciclo.CountSingleComp)
-                .Refrigerant = "R404A" : .Te = -10 : .Tc = 40 : .OH = 10 : .EvOH = 5 : .OilMaxTemp = 140 : .FS = 1
-                .CName = nome
-                .MotorDescription = "460/3/60/DOL UL"
+            With Voce(ciclo, "R404A", nome, "460/3/60/DOL UL")
+                .FS = 1
                 .Calcola(fam(0, "index"))
             End With
         Next

@@ -7,29 +7,6 @@ Imports System.Drawing.Printing
 ''' </summary>
 Public Class PrintTests
 
-    Private Sub Scegli(ByVal cb As ComboBox, ByVal voce As String)
-        cb.SelectedIndex = cb.Items.IndexOf(voce)
-        Assert.True(cb.SelectedIndex >= 0, voce & " not in " & cb.Name)
-    End Sub
-
-    ''' <summary>Calculates row 1 of the family (or of the unit) and opens its Technical data.</summary>
-    Private Function DatiTecnici(ByVal famiglia As String, Optional ByVal unità As String = Nothing) As TecData
-        Dim f As frmMainScreen = CALSAZA.My.MyProject.Forms.frmMainScreen
-        f.Show()
-        Application.DoEvents()
-        If unità Is Nothing Then
-            Scegli(f.box_Family, famiglia)
-        Else
-            f.opt_Units.Checked = True
-            Scegli(f.box_FamilyUnits, famiglia)
-            Scegli(f.box_Unit, unità)
-        End If
-        f.cmd_Calculate.PerformClick()
-        f.cmd_TecData_1.PerformClick()
-        Application.DoEvents()
-        Return CALSAZA.My.MyProject.Forms.TecData
-    End Function
-
     ''' <summary>
     ''' Ticks the given sections in frm_printTech after its Load (which leaves coupling and
     ''' EcoDesign off where TecData has no such tab) and prints into preview pages; a page
@@ -70,15 +47,6 @@ Public Class PrintTests
 
     ' The model line of the page heading, under the version line.
     Private ReadOnly Intestazione As New Rectangle(70, 150, 200, 20)
-
-    Private Sub Chiudi()
-        With CALSAZA.My.MyProject.Forms
-            .TecData = Nothing
-            .frm_info = Nothing
-            .frm_printTech = Nothing
-            .frmMainScreen = Nothing
-        End With
-    End Sub
 
     <Fact>
     Public Sub CompressorPrintsOnePagePerChosenGroup()
@@ -122,7 +90,7 @@ Public Class PrintTests
     <Fact>
     Public Sub CondensingUnitPrintsCharacteristicsUnderItsEnvelope()
         Try
-            Dim t As TecData = DatiTecnici("Condensing units EWA (EC fans)", "EWA 15-4E")
+            Dim t As TecData = DatiTecnici(Schermata("Condensing units EWA (EC fans)", "EWA 15-4E"))
             Dim pt As frm_printTech = CALSAZA.My.MyProject.Forms.frm_printTech
             Dim p() As Bitmap = Pagine(t, pt.ck_lim, pt.ck_char, pt.ck_EcoD)
             Assert.Equal(2, p.Length)
@@ -173,9 +141,7 @@ Public Class PrintTests
                                            Next
                                            pt.cmd_OK.PerformClick()
                                        ElseIf t.PrintPreviewDialog1.Visible Then
-                                           Dim c As Control = t.PrintPreviewDialog1.PrintPreviewControl
-                                           anteprima = New Bitmap(c.Width, c.Height)
-                                           c.DrawToBitmap(anteprima, New Rectangle(0, 0, c.Width, c.Height))
+                                           anteprima = Dipinto(t.PrintPreviewDialog1.PrintPreviewControl)
                                            t.PrintPreviewDialog1.Close()
                                        ElseIf dialogo IsNot Nothing AndAlso giri < 50 Then
                                            dialogo.AcceptButton.PerformClick()

@@ -3,9 +3,7 @@ Imports CALSAZA
 Public Class StartTests
     <Fact>
     Public Sub StartupFormOpensAsMainWindow()
-        Dim f As frmMainScreen = CALSAZA.My.MyProject.Forms.frmMainScreen
-        f.Show()
-        Application.DoEvents()
+        Dim f As frmMainScreen = Schermata()
         Assert.True(f.Visible)
         f.Close()
     End Sub

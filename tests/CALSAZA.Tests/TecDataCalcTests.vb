@@ -7,35 +7,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class TecDataCalcTests
 
-    Private Function Schermata() As frmMainScreen
-        Dim f As frmMainScreen = CALSAZA.My.MyProject.Forms.frmMainScreen
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    ''' <summary>Calculates row 1 and opens its Technical data.</summary>
-    Private Function DatiTecnici(ByVal f As frmMainScreen) As TecData
-        f.cmd_Calculate.PerformClick()
-        f.cmd_TecData_1.PerformClick()
-        Application.DoEvents()
-        Return CALSAZA.My.MyProject.Forms.TecData
-    End Function
-
-    Private Sub Chiudi()
-        With CALSAZA.My.MyProject.Forms
-            .TecData = Nothing
-            .frm_info = Nothing
-            .frm_printTech = Nothing
-            .frmMainScreen = Nothing
-        End With
-    End Sub
-
-    Private Sub Scegli(ByVal cb As ComboBox, ByVal voce As String)
-        cb.SelectedIndex = cb.Items.IndexOf(voce)
-        Assert.True(cb.SelectedIndex >= 0, voce & " not in " & cb.Name)
-    End Sub
-
     ''' <summary>Te -40…-30 and Tc 40…45 by 5: (-40, 45) is outside the SH envelope.</summary>
     Private Function TabellaSH(ByVal f As frmMainScreen) As TecData
         Scegli(f.box_Family, "Semi-hermetic reciprocating SH")
@@ -112,8 +83,7 @@ Public Class TecDataCalcTests
     <Fact>
     Public Sub RefitReproducesTheStoredPolynomialAtTheReferenceConditions()
         Try
-            Dim f As frmMainScreen = Schermata()
-            Scegli(f.box_Family, "Semi-hermetic reciprocating SH")
+            Dim f As frmMainScreen = Schermata("Semi-hermetic reciprocating SH")
             Scegli(f.box_Comp_1, "B4-15.2Y")
             Dim t As TecData = DatiTecnici(f)
             Dim k As Compressor = f.Compressori(0, "index")
@@ -141,10 +111,6 @@ Public Class TecDataCalcTests
         End Try
     End Sub
 
-    Private Shared Function EN12900(ByVal c() As Double, ByVal S As Double, ByVal D As Double) As Double
-        Return c(0) + c(1) * S + c(2) * D + c(3) * S * S + c(4) * S * D + c(5) * D * D + c(6) * S * S * S + c(7) * D * S * S + c(8) * S * D * D + c(9) * D * D * D
-    End Function
-
     ''' <summary>
     ''' The SEPR of an EC unit worked by hand from its rated points A…D (MT column): demand
     ''' PA·(0.4 + 0.6·(T − 5)/27), on/off degradation Cdc 0.25, hours 292, 1428, 1596, 4196.
@@ -152,10 +118,7 @@ Public Class TecDataCalcTests
     <Fact>
     Public Sub EcoDesignSeprIsWorkedFromTheRatedPoints()
         Try
-            Dim f As frmMainScreen = Schermata()
-            f.opt_Units.Checked = True
-            Scegli(f.box_FamilyUnits, "Condensing units EWA (EC fans)")
-            Scegli(f.box_Unit, "EWA 15-4E")
+            Dim f As frmMainScreen = Schermata("Condensing units EWA (EC fans)", "EWA 15-4E")
             Dim t As TecData = DatiTecnici(f)
             Dim g As DataGridView = t.tblEcodesign
             ' Five-condition layout: first table Te, PA, SEPR; tables A, B, C, D, 3; 7 other items.

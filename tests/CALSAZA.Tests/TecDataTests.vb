@@ -6,38 +6,6 @@ Imports CALSAZA
 ''' </summary>
 Public Class TecDataTests
 
-    Private Function Schermata() As frmMainScreen
-        Dim f As frmMainScreen = CALSAZA.My.MyProject.Forms.frmMainScreen
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Sub Scegli(ByVal cb As ComboBox, ByVal voce As String)
-        cb.SelectedIndex = cb.Items.IndexOf(voce)
-        Assert.True(cb.SelectedIndex >= 0, voce & " not in " & cb.Name)
-    End Sub
-
-    ''' <summary>The main screen on family fam, then Calculate and Technical data of row 1.</summary>
-    Private Function DatiTecnici(ByVal fam As String, Optional ByVal prima As Action(Of frmMainScreen) = Nothing) As TecData
-        Dim f As frmMainScreen = Schermata()
-        Scegli(f.box_Family, fam)
-        If prima IsNot Nothing Then prima(f)
-        f.cmd_Calculate.PerformClick()
-        f.cmd_TecData_1.PerformClick()
-        Application.DoEvents()
-        Return CALSAZA.My.MyProject.Forms.TecData
-    End Function
-
-    Private Sub Chiudi()
-        With CALSAZA.My.MyProject.Forms
-            .frm_printTech = Nothing
-            .TecData = Nothing
-            .frm_info = Nothing
-            .frmMainScreen = Nothing
-        End With
-    End Sub
-
     ''' <summary>Runs azione while a timer closes every message box it shows; gives how many.</summary>
     Private Function ChiudendoMsgBox(ByVal azione As Action) As Integer
         Dim n As Integer = 0
@@ -71,12 +39,6 @@ Public Class TecDataTests
         DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
         Application.DoEvents()
     End Sub
-
-    Private Function Dipinto(ByVal c As Control) As Bitmap
-        Dim b As New Bitmap(c.Width, c.Height)
-        c.DrawToBitmap(b, New Rectangle(0, 0, c.Width, c.Height))
-        Return b
-    End Function
 
     Private Function Pixel(ByVal b As Bitmap, ByVal colore As Color, ByVal r As Rectangle) As Integer
         Dim n As Integer = 0
@@ -265,9 +227,7 @@ Public Class TecDataTests
             Dim f As frmMainScreen = Schermata()
             f.opt_Units.Checked = True
             f.box_FamilyUnits.SelectedIndex = 0
-            f.cmd_Calculate.PerformClick()
-            f.cmd_TecData_1.PerformClick()
-            Dim t As TecData = CALSAZA.My.MyProject.Forms.TecData
+            Dim t As TecData = DatiTecnici(f)
             Assert.False(t.tabInfo.TabPages.Contains(t.tabEcoDesign))
             Assert.False(t.tabInfo.TabPages.Contains(t.tabCoupling))
             Assert.Equal("Unit|MWA 15-4", Righe(t.tblTec)(0))
