@@ -61,37 +61,14 @@ Partial Public Class TecData
     ''' di riferimento restano nella forma "testo = valore" che la stampa divide.
     ''' </summary>
     Private Sub RecuperaPolyEN(ByVal c As Performance)
-        Dim k As Compressor
+        Dim k As Compressor = CompressoreSelezionato(c)
+        Dim coeff(3)() As Double
+        For g As Integer = 0 To 3
+            coeff(g) = k.Coefficienti(c.Refrigerant, g, c.isEco = 1)
+        Next
+        ScriviPoly(tblPoly_EN, k, c, coeff)
+
         With frmMainScreen
-            If Not .gbIsAirCondUnit Then
-                k = .Compressori(c.Compressor, "index")
-            Else
-                k = .gbUnitàCondensantiAria.Compressori(c.Compressor, "index")
-            End If
-
-            ' Grandezze 0…3 di Compressor.Coefficienti: resa e potenza in W, corrente in A,
-            ' portata in kg/h.
-            Dim nomi() As String = {.gbDizionario.Desc2(72) & " [W]", .gbDizionario.Desc2(75) & " [W]", .gbDizionario.Desc2(77) & " [A]", .gbDizionario.Desc2(79) & " [kg/h]"}
-
-            tblPoly_EN.Columns.Clear()
-            For g As Integer = 0 To nomi.Length - 1
-                Dim coeff() As Double = k.Coefficienti(c.Refrigerant, g, c.isEco = 1)
-                ' Una grandezza senza dati per il refrigerante non ha colonna.
-                If coeff IsNot Nothing Then
-                    If tblPoly_EN.Columns.Count = 0 Then
-                        tblPoly_EN.Columns.Add("C", "")
-                        tblPoly_EN.Rows.Add(10)
-                        For i As Integer = 0 To 9
-                            tblPoly_EN(0, i).Value = "C" & (i + 1)
-                        Next
-                    End If
-                    Dim col As Integer = tblPoly_EN.Columns.Add("G" & g, nomi(g))
-                    For i As Integer = 0 To 9
-                        tblPoly_EN(col, i).Value = coeff(i).ToString("G6")
-                    Next
-                End If
-            Next
-
             ' Colonne strette a sinistra del pannello delle condizioni, intestazioni su tre righe
             ' come nella stampa.
             For Each col As DataGridViewColumn In tblPoly_EN.Columns
@@ -111,6 +88,34 @@ Partial Public Class TecData
             End If
             lbl_legendSD.Visible = k.Type <> "SK"
             lbl_Tasp.Text = .gbDizionario.Desc2(95) & " = " & .gbUM(6).CustomUMs(k.PolySH)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Scrive in grid i coefficienti EN 12900 coeff(g): colonna 0 C1…C10, poi una colonna per
+    ''' grandezza (0…3 di Compressor.Coefficienti: resa e potenza in W, corrente in A, portata in
+    ''' kg/h) che il compressore ha per il refrigerante; "-" dove coeff(g) manca.
+    ''' </summary>
+    Private Sub ScriviPoly(ByVal grid As DataGridView, ByVal k As Compressor, ByVal c As Performance, ByVal coeff()() As Double)
+        With frmMainScreen.gbDizionario
+            Dim nomi() As String = {.Desc2(72) & " [W]", .Desc2(75) & " [W]", .Desc2(77) & " [A]", .Desc2(79) & " [kg/h]"}
+            grid.Columns.Clear()
+            For g As Integer = 0 To nomi.Length - 1
+                ' Una grandezza senza dati per il refrigerante non ha colonna.
+                If k.Coefficienti(c.Refrigerant, g, c.isEco = 1) IsNot Nothing Then
+                    If grid.Columns.Count = 0 Then
+                        grid.Columns.Add("C", "")
+                        grid.Rows.Add(10)
+                        For i As Integer = 0 To 9
+                            grid(0, i).Value = "C" & (i + 1)
+                        Next
+                    End If
+                    Dim col As Integer = grid.Columns.Add("G" & g, nomi(g))
+                    For i As Integer = 0 To 9
+                        grid(col, i).Value = If(coeff(g) Is Nothing, "-", coeff(g)(i).ToString("G6"))
+                    Next
+                End If
+            Next
         End With
     End Sub
 

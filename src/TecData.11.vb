@@ -262,25 +262,7 @@ Partial Public Class TecData
             Next
         End If
 
-        ' Laid out as RecuperaPolyEN lays out tblPoly_EN: C1…C10, then a column per quantity that
-        ' the compressor has coefficients for.
-        With tblPoly_Custom
-            Dim nomi() As String = {frmMainScreen.gbDizionario.Desc2(72) & " [W]", frmMainScreen.gbDizionario.Desc2(75) & " [W]", frmMainScreen.gbDizionario.Desc2(77) & " [A]", frmMainScreen.gbDizionario.Desc2(79) & " [kg/h]"}
-            .Columns.Clear()
-            .Columns.Add("C", "")
-            .Rows.Add(10)
-            For i As Integer = 0 To 9
-                .Item(0, i).Value = "C" & (i + 1)
-            Next
-            For g As Integer = 0 To 3
-                If comp.Coefficienti(c.Refrigerant, g, c.isEco = 1) IsNot Nothing Then
-                    Dim col As Integer = .Columns.Add("G" & g, nomi(g))
-                    For i As Integer = 0 To 9
-                        .Item(col, i).Value = If(coeff(g) Is Nothing, "-", coeff(g)(i).ToString("G6"))
-                    Next
-                End If
-            Next
-        End With
+        ScriviPoly(tblPoly_Custom, comp, c, coeff)
 
         ' Reference labels in the "text = value" form that the print splits.
         With frmMainScreen.gbDizionario
@@ -489,8 +471,7 @@ Partial Public Class TecData
     End Function
 
     Private Function CompressoreSelezionato(ByVal c As Performance) As Compressor
-        If Not frmMainScreen.gbIsAirCondUnit Then Return frmMainScreen.Compressori(c.Compressor, "index")
-        Return frmMainScreen.gbUnitàCondensantiAria.Compressori(c.Compressor, "index")
+        Return frmMainScreen.ListaCompressori()(c.Compressor, "index")
     End Function
 
 End Class

@@ -401,7 +401,7 @@ Public Class frmMainScreen
 
 #Region "Righe dei compressori"
 
-    Private Function ListaCompressori() As ListWelrevioCompressors
+    Friend Function ListaCompressori() As ListWelrevioCompressors
         If gbIsAirCondUnit Then Return gbUnitàCondensantiAria.Compressori
         Return Compressori
     End Function
