@@ -384,6 +384,8 @@ Public Class Performance
         Dim d As Boolean = False
         Dim j As Integer = px.Count - 1
         For i As Integer = 0 To px.Count - 1
+            ' Un punto su un lato o su un vertice è nei limiti.
+            If Math.Abs((px(i) - px(j)) * (y - py(j)) - (py(i) - py(j)) * (x - px(j))) < 0.000001 AndAlso (x - px(i)) * (x - px(j)) <= 0 AndAlso (y - py(i)) * (y - py(j)) <= 0 Then Return True
             If (py(i) > y) <> (py(j) > y) AndAlso x < (px(j) - px(i)) * (y - py(i)) / (py(j) - py(i)) + px(i) Then d = Not d
             j = i
         Next

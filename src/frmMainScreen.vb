@@ -277,7 +277,12 @@ Public Class frmMainScreen
         Dim tk As Boolean = Compressori.Count > 0 AndAlso Compressori(0, "index").Type = "TK" AndAlso Not gbIsAirCondUnit
         box_SkTk.Visible = tk
         lbl_SkTk.Visible = tk
-        If Not tk Then box_SkTk.SelectedIndex = 0
+        If Not tk Then
+            box_SkTk.SelectedIndex = 0
+        ElseIf box_SkTk.SelectedIndex = 0 Then
+            ' Già subcritico: l'evento non scatta, ma la Tc iniziale del TK vale lo stesso.
+            box_SkTk_SelectedIndexChanged(box_SkTk, EventArgs.Empty)
+        End If
 
         RiempiRighe()
     End Sub

@@ -110,6 +110,20 @@ Public Class MainScreenTests
     End Sub
 
     <Fact>
+    Public Sub ChoosingTheCo2FamilyStartsSubcriticalBelowItsCriticalPoint()
+        Try
+            Dim f As frmMainScreen = Schermata("Semi-hermetic reciprocating SH")
+            Scegli(f.box_Family, "Transcritical CO2 TK")
+            Assert.Equal(0, f.box_SkTk.SelectedIndex)
+            Assert.Equal(25D, f.ud_Tc.Value)
+            f.cmd_Calculate.PerformClick()
+            Assert.Equal("", f.Ciclo(1).ErrorCode)
+        Finally
+            Chiudi()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UnitModeCalculatesTheUnitFromTheAmbient()
         Try
             Dim f As frmMainScreen = Schermata()

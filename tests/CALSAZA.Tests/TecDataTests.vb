@@ -182,6 +182,7 @@ Public Class TecDataTests
             Assert.True(t.tabInfo.TabPages.Contains(t.tabCoupling))
             Assert.Equal({"11 kW", "15 kW", "18.5 kW"}, t.boxMotoreGiuntoCoprigiunto.Items.Cast(Of String).ToArray)
             t.boxMotoreGiuntoCoprigiunto.SelectedIndex = 2
+            Assert.Equal("Compressor shaft|35 mm", Righe(t.tblMotoreGiuntoCoprigiunto)(2))
             Assert.Equal("Coupling|GJ 35/48", Righe(t.tblMotoreGiuntoCoprigiunto)(3))
             Assert.Contains(vbCr & "Motor power" & vbTab & "18.5 kW" & vbCr, Esporta(t.cmd_Export_Coupling))
             Assert.Equal("rpm", t.lbl_F_UM_poly.Text)
