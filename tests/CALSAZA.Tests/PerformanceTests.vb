@@ -67,15 +67,10 @@ Public Class PerformanceTests
     Public Sub PointsOnTheEnvelopeLimitsAreInside()
         ' SH envelope: ... 12.5,60 12.5,30 ... (a vertical edge, then the top edge to -15,60).
         Dim k As Compressor = Compressori(110)(1101, "key")
-        For Each punto In {(12.5, 40.0), (0.0, 60.0), (12.5, 60.0)}
+        For Each punto In {(12.5, 40.0, ""), (0.0, 60.0, ""), (12.5, 60.0, ""), (12.6, 40.0, "10"), (0.0, 60.1, "10")}
             Dim p As Performance = Entrata("R404A", punto.Item1, punto.Item2)
             p.Calcola(k)
-            Assert.Equal("", p.ErrorCode)
-        Next
-        For Each punto In {(12.6, 40.0), (0.0, 60.1)}
-            Dim p As Performance = Entrata("R404A", punto.Item1, punto.Item2)
-            p.Calcola(k)
-            Assert.Equal("10", p.ErrorCode)
+            Assert.Equal(punto.Item3, p.ErrorCode)
         Next
     End Sub
 
