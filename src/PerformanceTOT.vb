@@ -81,7 +81,8 @@ Public Class PerformanceTOT
             If xPSingleComp(i).ErrorCode <> "10" And frmMainScreen.Compressori.ModelDef <> 166 Then
                 ' And binds tighter than Or, so ModelDef 210 or 215 enters this branch even for
                 ' the two names listed, which are excluded only within the 100 to 150 range.
-                If frmMainScreen.Compressori.ModelDef > 99 And frmMainScreen.Compressori.ModelDef < 151 And xPSingleComp(i).CName <> "2V15-56.32Y" And xPSingleComp(i).CName <> "2V20-62.35Y" Or frmMainScreen.Compressori.ModelDef = 210 Or frmMainScreen.Compressori.ModelDef = 215 Then
+                ' ModelDef 120 enters only with a UL motor, its other motors take the ModelDef 120 branch.
+                If frmMainScreen.Compressori.ModelDef > 99 And frmMainScreen.Compressori.ModelDef < 151 And (frmMainScreen.Compressori.ModelDef <> 120 OrElse xPSingleComp(i).MotorDescription Like "* UL") And xPSingleComp(i).CName <> "2V15-56.32Y" And xPSingleComp(i).CName <> "2V20-62.35Y" Or frmMainScreen.Compressori.ModelDef = 210 Or frmMainScreen.Compressori.ModelDef = 215 Then
                     Select Case xPSingleComp(i).MotorDescription
                         Case "575/3/60/DOL UL"
                             ' CName(0) is the first character, so an empty CName throws here.

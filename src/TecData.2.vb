@@ -105,13 +105,10 @@ Partial Public Class TecData
                                     End If
                                 Case "S"c, "V"c, "W"c, "Z"c
                                     If frmMS.gbUM(16).Unità = "60 Hz" Then
-                                        ' Here and in the matching 60 Hz branches, the choice is
-                                        ' written to the combo box rather than to
-                                        ' SingleComp.MotorConnessione.
                                         If (frmMS.box_pSupDisp.SelectedItem = "575/3/60" OrElse frmMS.box_pSupDisp.SelectedItem = "208-230/3/60") OrElse (frmMS.Compressori.ModelDef = 215 AndAlso frmMS.box_pSupDisp.SelectedItem = "460/3/60") Then
-                                            cbox.SelectedItem = "PWS UL"
+                                            SingleComp.MotorConnessione = "PWS UL"
                                         Else
-                                            cbox.SelectedItem = "DOL UL" 'Inserita bool per forzare la PWS per i modelli ZF215 che hanno solo i motori a 460V
+                                            SingleComp.MotorConnessione = "DOL UL" 'Inserita bool per forzare la PWS per i modelli ZF215 che hanno solo i motori a 460V
                                         End If
                                     Else
                                         SingleComp.MotorConnessione = "PWS"
@@ -119,9 +116,9 @@ Partial Public Class TecData
                                 Case "2"c
                                     If frmMS.gbUM(16).Unità = "60 Hz" Then
                                         If frmMS.box_pSupDisp.SelectedItem = "575/3/60" OrElse frmMS.box_pSupDisp.SelectedItem = "208-230/3/60" Then
-                                            cbox.SelectedItem = "PWS UL"
+                                            SingleComp.MotorConnessione = "PWS UL"
                                         Else
-                                            cbox.SelectedItem = "DOL UL"
+                                            SingleComp.MotorConnessione = "DOL UL"
                                         End If
                                     Else
                                         SingleComp.MotorConnessione = "PWS"
@@ -139,9 +136,9 @@ Partial Public Class TecData
                                         Case "S"c, "V"c, "W"c, "Z"c
                                             If frmMS.gbUM(16).Unità = "60 Hz" Then
                                                 If frmMS.box_pSupDisp.SelectedItem = "575/3/60" OrElse frmMS.box_pSupDisp.SelectedItem = "208-230/3/60" Then
-                                                    cbox.SelectedItem = "PWS UL"
+                                                    SingleComp.MotorConnessione = "PWS UL"
                                                 Else
-                                                    cbox.SelectedItem = "DOL UL"
+                                                    SingleComp.MotorConnessione = "DOL UL"
                                                 End If
                                             Else
                                                 SingleComp.MotorConnessione = "PWS"

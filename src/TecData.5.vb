@@ -77,7 +77,7 @@ Partial Public Class TecData
                 ListaComp = .Compressori
             Else
                 k = .gbUnitàCondensantiAria.Compressori(LeC.Compressor, "index")
-                ListaComp = .Compressori
+                ListaComp = .gbUnitàCondensantiAria.Compressori
             End If
 
             k.CalcLimEstremi(minX, maxX, minY, maxY)

@@ -63,6 +63,7 @@ Partial Public Class TecData
                 Dim rr As Region
                 rr = New Region(gbCampo(i))
                 e.Graphics.IntersectClip(rr)
+                rr.Dispose()
             Next
             ' Filling the whole client rectangle under the clip paints exactly the intersection.
             ' ResetClip must follow, or every later path would be clipped to it.
@@ -239,6 +240,7 @@ Partial Public Class TecData
             e.Graphics.DrawPath(p, gbPuntoSelezionato)
             e.Graphics.FillPath(Brushes.Red, gbPuntoSelezionato)
         End If
+        p.Dispose()
 
     End Sub
 
@@ -289,7 +291,8 @@ Partial Public Class TecData
         tblMotoreGiuntoCoprigiunto.Columns.Clear()
         If boxMotoreGiuntoCoprigiunto.Items.Count > 0 Then
             Chiave = boxMotoreGiuntoCoprigiunto.SelectedIndex
-            Dim item As MotoreGiuntoCoprigiunto = My.Forms.frmMainScreen.Compressori(Me.gbComp, "index").MotoreGiuntoCoprigiuntoItem(Chiave)
+            ' The same compressor list GestisciMotoreGiuntoCoprigiunto filled the box from.
+            Dim item As MotoreGiuntoCoprigiunto = If(My.Forms.frmMainScreen.gbIsAirCondUnit, My.Forms.frmMainScreen.gbUnitàCondensantiAria.Compressori, My.Forms.frmMainScreen.Compressori)(Me.gbComp, "index").MotoreGiuntoCoprigiuntoItem(Chiave)
 
             temp(0) = item.kWMotore.ToString & " kW"
             ' Shaft sizes are divided by 1000 before unit conversion, e.g. 28 becomes 0.028.
@@ -431,7 +434,12 @@ Partial Public Class TecData
         Dim V As Integer
         H = CInt(ImgHigh.Width * gbZoom)
         V = CInt(ImgHigh.Height * gbZoom)
-        Me.pbox_Drawing.Image = New Bitmap(H, V)
+        Try
+            Me.pbox_Drawing.Image = New Bitmap(H, V)
+        Catch ex As ArgumentException
+            ' Below one pixel there is no bitmap to make, so the previous factor stays.
+            gbZoom *= 1.25
+        End Try
         Me.pbox_Drawing.Refresh()
     End Sub
 

@@ -87,7 +87,8 @@ Partial Public Class TecData
             'loop through cells until last row
             While ir < tblPerformanceDetails.RowCount - 1
                 'inner loop thru cells until last cellin row
-                While strCellValue = "-" And ir < 1 + (im + 1) * (Math.Ceiling((ud_TcEnd.Value - ud_TcStart.Value) / ud_TcInc.Value)) + 1
+                strCellValue = "-"
+                While strCellValue = "-" And ir < (im + 1) * (Math.Ceiling((ud_TcEnd.Value - ud_TcStart.Value) / ud_TcInc.Value) + 2)
                     While strCellValue = "-" And ic < tblPerformanceDetails.ColumnCount - 1
                         strCellValue = tblPerformanceDetails.Item(ic, ir).Value.ToString
                         ic = ic + 1

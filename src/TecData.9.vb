@@ -290,6 +290,7 @@ Partial Class TecData
                             Dim newpath As New Region(gbCampo(bt))
 
                             e.Graphics.IntersectClip(newpath)
+                            newpath.Dispose()
 
                         Next
                         e.Graphics.ResetTransform()
@@ -576,9 +577,9 @@ Partial Class TecData
                         If frmMainScreen.gbIsAirCondUnit Or is2stageECO > 0 Then
 
                             If (box_DrawingsOption.SelectedIndex = 1) Then
-                                e.Graphics.DrawImage(ImgHigh2, RectOriginDraw)
-                            Else
                                 e.Graphics.DrawImage(ImgHigh, RectOriginDraw)
+                            Else
+                                e.Graphics.DrawImage(ImgHigh2, RectOriginDraw)
                             End If
                         Else
                             e.Graphics.DrawImage(ImgHigh, RectOriginDraw)
@@ -877,6 +878,7 @@ Partial Class TecData
                             Dim newpath As New Region(gbCampo(bt))
 
                             e.Graphics.IntersectClip(newpath)
+                            newpath.Dispose()
 
                         Next
                         e.Graphics.ResetTransform()

@@ -82,7 +82,9 @@ Partial Public Class TecData
         If SingleComp.ErrorCode <> "10" And frmMainScreen.Compressori.ModelDef <> 166 Then 'se il compressore è nei limiti di impiego
             ' And binds tighter than Or, so ModelDef 210 or 215 takes this branch even for the two
             ' excluded names. Or and And evaluate every operand here.
+            ' ModelDef 120 takes this branch only for a UL motor; its other motors get theirs below.
             If frmMainScreen.Compressori.ModelDef > 99 And frmMainScreen.Compressori.ModelDef < 151 _
+                                    And (frmMainScreen.Compressori.ModelDef <> 120 OrElse SingleComp.MotorDescription Like "* UL") _
                                     And SingleComp.CName <> "2V15-56.32Y" And SingleComp.CName <> "2V20-62.35Y" Or _
                                     frmMainScreen.Compressori.ModelDef = 210 Or frmMainScreen.Compressori.ModelDef = 215 Then 'vecchia serie di compressori
                 Select Case SingleComp.MotorDescription

@@ -84,6 +84,26 @@ Public Class MainScreenTests
             ' ULconnection (in AcquisizioneDatiSelezione) and DefineTotal both append the code.
             Assert.Equal("B4-15.2Y-4SU", f.Ciclo(1).CName)
             Assert.Equal("B4-15.2Y-4SU", Info.Columns(0).HeaderText)
+
+            ' The automatic connection of the polynomial iteration goes into the motor
+            ' description; the row keeps the connection chosen on it.
+            Scegli(f.box_Comp_1, "S6-30.2Y")
+            Assert.Equal("PWS UL", f.box_Conn_1.SelectedItem)
+            f.automaticConn = True
+            Dim p As New Performance With {.Compressor = f.box_Comp_1.SelectedIndex, .CName = "S6-30.2Y"}
+            CALSAZA.My.MyProject.Forms.TecData.AcquisizioneDatiSelezione(1, p, True)
+            Assert.Equal("460/3/60/DOL UL", p.MotorDescription)
+            Assert.Equal("PWS UL", f.box_Conn_1.SelectedItem)
+
+            ' The two-stage series has no UL motors: its 460 V PWS motor gets its own code.
+            Scegli(f.box_Family, "Two-stage reciprocating TS")
+            Scegli(f.box_powerSup, "60 Hz")
+            Scegli(f.box_pSupDisp, "460/3/60")
+            Assert.Equal("PWS", f.box_Conn_1.SelectedItem)
+            f.ud_Te.Value = -30
+            f.ud_Tc.Value = 40
+            f.cmd_Calculate.PerformClick()
+            Assert.Equal("2S6-25.2Y-4PU", f.Ciclo(1).CName)
         Finally
             Chiudi()
         End Try

@@ -113,6 +113,15 @@ Public Class PrintTests
             Dim p() As Bitmap = Pagine(t, CALSAZA.My.MyProject.Forms.frm_printTech.ck_dim)
             Assert.Equal(2, p.Length)
             Assert.True(Scritto(p(1), New Rectangle(70, 240, 680, 60)))
+            Chiudi()
+
+            ' With ECO chosen, the two-stage drawing on its own page is the ECO one, as on screen.
+            t = DatiTecnici("Two-stage reciprocating TS", Sub(f) f.box_Eco_1.SelectedIndex = 1)
+            t.ImgHigh = New Bitmap(100, 200)
+            Graphics.FromImage(t.ImgHigh).Clear(Color.Black)
+            t.ImgHigh2 = New Bitmap(100, 200)
+            p = Pagine(t, CALSAZA.My.MyProject.Forms.frm_printTech.ck_dim)
+            Assert.True(Scritto(p(0), New Rectangle(p(0).Width \ 2, p(0).Height \ 2, 4, 4)))
         Finally
             Chiudi()
         End Try

@@ -70,6 +70,11 @@ Public Class TecDataCalcTests
             Dim campo = Function(nome As String) GetType(TecData).GetField(nome, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(t)
             Assert.Equal(3, campo("gbRigheParametro"))
             Assert.Equal(True, campo("gbStampaPerformance"))
+            Assert.Equal(11, campo("gbMax_c"))
+            ' A longer value in a later block narrows the printed columns too.
+            g(2, 4).Value = "123456.78"
+            GetType(TecData).GetMethod("PrintDocument1_BeginPrint", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {Nothing, Nothing})
+            Assert.Equal(8, campo("gbMax_c"))
         Finally
             Chiudi()
         End Try

@@ -240,6 +240,11 @@ Public Class TecDataTests
             p.Show()
             Assert.False(p.ck_EcoD.Enabled Or p.ck_EcoD.Checked Or p.ck_coup.Checked)
             Assert.True(p.ck_tech.Checked)
+
+            ' A unit compressor with couplings shows the chosen one from the unit's own list.
+            f.gbUnitàCondensantiAria.Compressori(t.gbComp, "index").Giunti.Add(New MotoreGiuntoCoprigiunto With {.kWMotore = 7.5, .AlberoMotore = 38, .AlberoComp = 30, .Giunto = "GJ 30/38"})
+            t.GestisciMotoreGiuntoCoprigiunto(New Performance With {.Compressor = t.gbComp})
+            Assert.Equal({"Motor power|7.5 kW", "Coupling|GJ 30/38"}, {Righe(t.tblMotoreGiuntoCoprigiunto)(0), Righe(t.tblMotoreGiuntoCoprigiunto)(3)})
         Finally
             Chiudi()
         End Try
