@@ -292,7 +292,7 @@ Partial Public Class TecData
         If boxMotoreGiuntoCoprigiunto.Items.Count > 0 Then
             Chiave = boxMotoreGiuntoCoprigiunto.SelectedIndex
             ' The same compressor list GestisciMotoreGiuntoCoprigiunto filled the box from.
-            Dim item As MotoreGiuntoCoprigiunto = If(My.Forms.frmMainScreen.gbIsAirCondUnit, My.Forms.frmMainScreen.gbUnitàCondensantiAria.Compressori, My.Forms.frmMainScreen.Compressori)(Me.gbComp, "index").MotoreGiuntoCoprigiuntoItem(Chiave)
+            Dim item As MotoreGiuntoCoprigiunto = My.Forms.frmMainScreen.ListaCompressori()(Me.gbComp, "index").MotoreGiuntoCoprigiuntoItem(Chiave)
 
             temp(0) = item.kWMotore.ToString & " kW"
             ' Shaft sizes are divided by 1000 before unit conversion, e.g. 28 becomes 0.028.

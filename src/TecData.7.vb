@@ -214,7 +214,7 @@ Partial Public Class TecData
             .Clear()
             .AddText("Welrevio Selection Software 3 v" & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Revision & " - " & Date.Today & vbCr)
             .AddText(frmMainScreen.gbDizionario.Item(1083) & ":" & vbCr)
-            .AddText(frmMainScreen.gbDizionario.Item(1) & ":" & vbTab & If(frmMainScreen.gbIsAirCondUnit, frmMainScreen.gbUnitàCondensantiAria.Compressori, frmMainScreen.Compressori)(gbComp, "index").CName & vbCr)
+            .AddText(frmMainScreen.gbDizionario.Item(1) & ":" & vbTab & frmMainScreen.ListaCompressori()(gbComp, "index").CName & vbCr)
             ' Only the first two columns of each coupling row are copied, as name and value.
             For i As Integer = 0 To tblMotoreGiuntoCoprigiunto.RowCount - 1
                 .AddText(tblMotoreGiuntoCoprigiunto(0, i).Value & vbTab & tblMotoreGiuntoCoprigiunto(1, i).Value & vbCr)
