@@ -580,7 +580,7 @@ Public Class frmMainScreen
 #Region "Calcolo e dati tecnici"
 
     ''' <summary>
-    ''' J1: un elemento di Ciclo per ogni riga con unità, riempito con le regole di
+    ''' Un elemento di Ciclo per ogni riga con unità, riempito con le regole di
     ''' AcquisizioneDatiSelezione, calcolato, poi il totale; i risultati in frm_info.
     ''' </summary>
     Private Sub cmd_Calculate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmd_Calculate.Click
@@ -637,7 +637,7 @@ Public Class frmMainScreen
     End Sub
 
     ''' <summary>
-    ''' J2: i dati tecnici della riga, in una finestra nuova ogni volta (TecData legge la
+    ''' I dati tecnici della riga, in una finestra nuova ogni volta (TecData legge la
     ''' schermata nel suo Load), con i limiti del grafico del compressore di quella riga.
     ''' </summary>
     Private Sub cmd_TecData_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmd_TecData_1.Click, cmd_TecData_2.Click

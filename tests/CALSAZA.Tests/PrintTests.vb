@@ -2,7 +2,7 @@ Imports CALSAZA
 Imports System.Drawing.Printing
 
 ''' <summary>
-''' J14: the sections ticked in frm_printTech, printed by TecData's PrintDocument1 through a
+''' The sections ticked in frm_printTech, printed by TecData's PrintDocument1 through a
 ''' preview controller (as PrintPreviewDialog renders it), for a compressor and a condensing unit.
 ''' </summary>
 Public Class PrintTests

@@ -2,8 +2,8 @@ Imports CALSAZA
 Imports System.Reflection
 
 ''' <summary>
-''' TecData's calculations driven from the main screen: the performance table (J3), the
-''' polynomials refitted at the poly panel's conditions (J6) and the EcoDesign tables (J11).
+''' TecData's calculations driven from the main screen: the performance table, the
+''' polynomials refitted at the poly panel's conditions and the EcoDesign tables.
 ''' </summary>
 Public Class TecDataCalcTests
 

@@ -1,8 +1,8 @@
 Imports CALSAZA
 
 ''' <summary>
-''' Technical data opened from the main screen as a user opens it: the tabs that show data
-''' (J2, J4, J5, J7, J8, J9, J10, J12, J13) for compressors and condensing units (J15).
+''' Technical data opened from the main screen as a user opens it: the tabs that show data,
+''' for compressors and condensing units.
 ''' </summary>
 Public Class TecDataTests
 
@@ -59,7 +59,7 @@ Public Class TecDataTests
     End Function
 
     <Fact>
-    Public Sub J2_OpensWithTitleTabsConditionsAndTheEnvelopeRanges()
+    Public Sub OpensWithTitleTabsConditionsAndTheEnvelopeRanges()
         Try
             Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
             Dim f As frmMainScreen = CALSAZA.My.MyProject.Forms.frmMainScreen
@@ -85,7 +85,7 @@ Public Class TecDataTests
 
     ''' <summary>R744 transcritical: Y is the gas-cooler pressure and the selected point is drawn.</summary>
     <Fact>
-    Public Sub J4_J5_TranscriticalEnvelopeAndPolynomials()
+    Public Sub TranscriticalEnvelopeAndPolynomials()
         Try
             Dim t As TecData = DatiTecnici("Transcritical CO2 TK", Sub(f) f.box_SkTk.SelectedIndex = 1)
             t.tabInfo.SelectedTab = t.tabAppEnvelope
@@ -109,7 +109,7 @@ Public Class TecDataTests
     End Sub
 
     <Fact>
-    Public Sub J5_PolynomialExportCopiesReferenceAndCoefficients()
+    Public Sub PolynomialExportCopiesReferenceAndCoefficients()
         Try
             Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
             Assert.Equal("Suction superheat = 10.0 K", t.lbl_Tasp.Text)
@@ -124,7 +124,7 @@ Public Class TecDataTests
     End Sub
 
     <Fact>
-    Public Sub J7_TechnicalDataAndItsExport()
+    Public Sub TechnicalDataAndItsExport()
         Try
             Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
             Assert.Equal("Compressor|B4-15.2Y", Righe(t.tblTec)(0))
@@ -138,7 +138,7 @@ Public Class TecDataTests
     End Sub
 
     <Fact>
-    Public Sub J8_DistanceRecomputesTheSoundPressure()
+    Public Sub DistanceRecomputesTheSoundPressure()
         Try
             Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
             Dim a1 As Double = CDbl(t.tblSound(1, 1).Value)
@@ -154,7 +154,7 @@ Public Class TecDataTests
 
     ''' <summary>Two-stage with ECO: zoom, and the drawing option switching the ECO legend.</summary>
     <Fact>
-    Public Sub J9_ZoomAndTheEcoDrawingOption()
+    Public Sub ZoomAndTheEcoDrawingOption()
         Try
             Dim t As TecData = DatiTecnici("Two-stage reciprocating TS", Sub(f) f.box_Eco_1.SelectedIndex = 1)
             Scheda(t.pbox_Drawing)
@@ -176,7 +176,7 @@ Public Class TecDataTests
     End Sub
 
     <Fact>
-    Public Sub J10_CouplingOfAnOpenCompressorAndItsExport()
+    Public Sub CouplingOfAnOpenCompressorAndItsExport()
         Try
             Dim t As TecData = DatiTecnici("Open reciprocating OX (X-line)")
             Assert.True(t.tabInfo.TabPages.Contains(t.tabCoupling))
@@ -192,7 +192,7 @@ Public Class TecDataTests
     End Sub
 
     <Fact>
-    Public Sub J12_DocumentsOfTheCompressorAreLinks()
+    Public Sub DocumentsOfTheCompressorAreLinks()
         Try
             Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
             Assert.Equal("Technical brochure: SH_Brochure.pdf" & vbCrLf & "Operating instructions: SH_Manual.pdf" & vbCrLf, t.LinkLabel1.Text)
@@ -206,7 +206,7 @@ Public Class TecDataTests
 
     ''' <summary>The condensing temperature sits where print group 3 puts it: 185, 6 scaled.</summary>
     <Fact>
-    Public Sub J13_PIDiagramCarriesTheOperatingValues()
+    Public Sub PIDiagramCarriesTheOperatingValues()
         Try
             Dim t As TecData = DatiTecnici("Semi-hermetic reciprocating SH")
             t.tabInfo.SelectedTab = t.Tab_PIdiagram
@@ -223,7 +223,7 @@ Public Class TecDataTests
 
     ''' <summary>AC-fan units: no coupling, no EcoDesign; unit rows first, in bold.</summary>
     <Fact>
-    Public Sub J15_UnitWithoutErPHidesEcoDesign()
+    Public Sub UnitWithoutErPHidesEcoDesign()
         Try
             Dim f As frmMainScreen = Schermata()
             f.opt_Units.Checked = True
