@@ -29,7 +29,7 @@ Partial Public Class TecData
     ''' </summary>
     Private Sub GestisciAppEnvelope(ByRef p As PictureBox, ByRef SingleComp As Performance, Optional rect As Rectangle = Nothing)
 
-        Dim gbLista As New List(Of Point)
+        Dim listaPunti As New List(Of Point)
         lbl_title_Ref.Font = New Font(lbl_title_Ref.Font.FontFamily, 11, FontStyle.Bold)
         lbl_conditions_ref.Font = New Font(lbl_conditions_ref.Font, CType(Me.Font.Size = 12, FontStyle))
         lbl_cert_title.Font = New Font(lbl_title_Ref.Font.FontFamily, 11, FontStyle.Bold)
@@ -53,7 +53,6 @@ Partial Public Class TecData
         Dim stepAsseX, stepAsseY As Double
         Dim punto, puntoFine As Point
 
-        Dim LeC As Performance = SingleComp
         Dim ListaComp As ListWelrevioCompressors
 
         bPicture = New Bitmap(5, 5)
@@ -73,10 +72,10 @@ Partial Public Class TecData
 
         With frmMainScreen
             If Not .gbIsAirCondUnit Then
-                k = .Compressori(LeC.Compressor, "index")
+                k = .Compressori(SingleComp.Compressor, "index")
                 ListaComp = .Compressori
             Else
-                k = .gbUnitàCondensantiAria.Compressori(LeC.Compressor, "index")
+                k = .gbUnitàCondensantiAria.Compressori(SingleComp.Compressor, "index")
                 ListaComp = .gbUnitàCondensantiAria.Compressori
             End If
 
@@ -157,11 +156,11 @@ Partial Public Class TecData
         Next
 
         With frmMainScreen
-            gbLista.Clear()
+            listaPunti.Clear()
             ' A pair whose Te and Tc are equal marks an unused slot and is skipped. The remaining
             ' points, in stored order, become the polygon's vertices.
             For Temp = 0 To k.Te_limit.Count - 1
-                If LeC.isEco = 0 Then
+                If SingleComp.isEco = 0 Then
                     TeLim = k.Te_limit(Temp)
                     TcLim = k.Tc_limit(Temp)
                 Else
@@ -173,20 +172,20 @@ Partial Public Class TecData
                     If k.Type = "SK" Then
                         ' X always uses gbUM(5). Y uses gbUM(5) for SK and gbUM(7) for other
                         ' types, which matches the axis titles built further down.
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     Else
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     End If
 
                 End If
             Next
             gbCampo.Add(New GraphicsPath())
-            gbCampo.Last.AddPolygon(gbLista.ToArray)
-            gbLista.Clear()
+            gbCampo.Last.AddPolygon(listaPunti.ToArray)
+            listaPunti.Clear()
 
             gbCampoCooling = New List(Of GraphicsPath)
             For Temp = 0 To k.Cooling_Limit_Count - 1
-                If LeC.isEco = 0 Then
+                If SingleComp.isEco = 0 Then
                     TeLim = k.Te_Cooling_limit(Temp)
                     TcLim = k.Tc_Cooling_limit(Temp)
                 Else
@@ -196,22 +195,22 @@ Partial Public Class TecData
                 'non è detto che ci sia un punto per questo limite da mostrare adesso quindi va controllato
                 If TeLim <> TcLim Then
                     If k.Type = "SK" Then
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     Else
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     End If
                 End If
             Next
             ' Fewer than three valid points produce no polygon, so this list may stay empty.
-            If gbLista.Count > 2 Then
+            If listaPunti.Count > 2 Then
                 gbCampoCooling.Add(New GraphicsPath())
-                gbCampoCooling.Last.AddPolygon(gbLista.ToArray)
+                gbCampoCooling.Last.AddPolygon(listaPunti.ToArray)
             End If
-            gbLista.Clear()
+            listaPunti.Clear()
 
             gbCampoOnlyCooling = New List(Of GraphicsPath)
             For Temp = 0 To k.Inj_Limit_Count - 1
-                If LeC.isEco = 0 Then
+                If SingleComp.isEco = 0 Then
                     TeLim = k.Te_Inj_limit(Temp)
                     TcLim = k.Tc_Inj_limit(Temp)
                 Else
@@ -221,24 +220,24 @@ Partial Public Class TecData
                 'non è detto che ci sia un punto per questo limite da mostrare adesso quindi va controllato
                 If TeLim <> TcLim Then
                     If k.Type = "SK" Then
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     Else
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     End If
                 End If
             Next
-            If gbLista.Count > 2 Then
+            If listaPunti.Count > 2 Then
                 gbCampoOnlyCooling.Add(New GraphicsPath())
-                gbCampoOnlyCooling.Last.AddPolygon(gbLista.ToArray)
+                gbCampoOnlyCooling.Last.AddPolygon(listaPunti.ToArray)
             End If
             ' Each limit line is added only when both its points are valid, so this list holds
             ' zero to three paths. A path's position does not tell which curve it is once one is
             ' skipped.
             gbLineeParzializzazione = New List(Of GraphicsPath)
-            gbLista.Clear()
+            listaPunti.Clear()
             ' Each partial-load line is defined by just two points, index 0 and index 1.
             For QualeCurva = 0 To 1
-                If LeC.isEco = 0 Then
+                If SingleComp.isEco = 0 Then
                     TeLim = k.Te_Purple_limit(QualeCurva)
                     TcLim = k.Tc_Purple_limit(QualeCurva)
                 Else
@@ -247,19 +246,19 @@ Partial Public Class TecData
                 End If
                 If TeLim <> TcLim Then
                     If k.Type = "SK" Then
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     Else
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     End If
                 End If
             Next
-            If gbLista.Count > 1 Then
+            If listaPunti.Count > 1 Then
                 gbLineeParzializzazione.Add(New GraphicsPath())
-                gbLineeParzializzazione.Last.AddLine(gbLista(0), gbLista(1))
+                gbLineeParzializzazione.Last.AddLine(listaPunti(0), listaPunti(1))
             End If
-            gbLista.Clear()
+            listaPunti.Clear()
             For QualeCurva = 0 To 1
-                If LeC.isEco = 0 Then
+                If SingleComp.isEco = 0 Then
                     TeLim = k.Te_Green_limit(QualeCurva)
                     TcLim = k.Tc_Green_limit(QualeCurva)
                 Else
@@ -268,19 +267,19 @@ Partial Public Class TecData
                 End If
                 If TeLim <> TcLim Then
                     If k.Type = "SK" Then
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     Else
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     End If
                 End If
             Next
-            If gbLista.Count > 1 Then
+            If listaPunti.Count > 1 Then
                 gbLineeParzializzazione.Add(New GraphicsPath())
-                gbLineeParzializzazione.Last.AddLine(gbLista(0), gbLista(1))
+                gbLineeParzializzazione.Last.AddLine(listaPunti(0), listaPunti(1))
             End If
-            gbLista.Clear()
+            listaPunti.Clear()
             For QualeCurva = 0 To 1
-                If LeC.isEco = 0 Then
+                If SingleComp.isEco = 0 Then
                     TeLim = k.Te_Maroon_limit(QualeCurva)
                     TcLim = k.Tc_Maroon_limit(QualeCurva)
                 Else
@@ -289,21 +288,21 @@ Partial Public Class TecData
                 End If
                 If TeLim <> TcLim Then
                     If k.Type = "SK" Then
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(5).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     Else
-                        gbLista.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
+                        listaPunti.Add(New Point(.gbUM(5).CustomUM(TeLim) * ScalaTempX + InterceptTempX, -.gbUM(7).CustomUM(TcLim) * ScalaTempY + InterceptTempY))
                     End If
                 End If
             Next
-            If gbLista.Count > 1 Then
+            If listaPunti.Count > 1 Then
                 gbLineeParzializzazione.Add(New GraphicsPath())
-                gbLineeParzializzazione.Last.AddLine(gbLista(0), gbLista(1))
+                gbLineeParzializzazione.Last.AddLine(listaPunti(0), listaPunti(1))
             End If
         End With
 
         FormatoString = New StringFormat
         Dim fontString As New FontFamily("Arial")
-        Dim AngoloString As Integer = 0
+        Dim StileString As Integer = 0
         Dim Dimensione As Integer = 16
         ' A given rect gets 11-point text instead of 16.
         If rect <> Nothing Then Dimensione = 11
@@ -315,18 +314,18 @@ Partial Public Class TecData
             ' The label sits 10 px below the bottom axis and the axis title 30 px below it, since
             ' larger Y is lower on screen.
             punto.Y = -minY * ScalaTempY + InterceptTempY + 10
-            gbStringhe.Last.AddString(CStr(Temp), fontString, AngoloString, Dimensione, punto, FormatoString)
+            gbStringhe.Last.AddString(CStr(Temp), fontString, StileString, Dimensione, punto, FormatoString)
         Next
         punto.X = (minX + maxX) / 2 * ScalaTempX + InterceptTempX
         punto.Y = -minY * ScalaTempY + InterceptTempY + 30
-        gbStringhe.Last.AddString(frmMainScreen.gbDizionario.Desc2(143) & " [" & frmMainScreen.gbUM(5).Unità & "]", fontString, AngoloString, Dimensione, punto, FormatoString)
+        gbStringhe.Last.AddString(frmMainScreen.gbDizionario.Desc2(143) & " [" & frmMainScreen.gbUM(5).Unità & "]", fontString, StileString, Dimensione, punto, FormatoString)
 
         gbStringhe.Add(New GraphicsPath()) ''ADESSO ASSE Y
         For Temp = minY To maxY Step stepAsseY
             ' Y labels are centred 12 px left of the left axis.
             punto.X = minX * ScalaTempX + InterceptTempX - 12
             punto.Y = -Temp * ScalaTempY + InterceptTempY
-            gbStringhe.Last.AddString(CStr(Temp), fontString, AngoloString, Dimensione, punto, FormatoString)
+            gbStringhe.Last.AddString(CStr(Temp), fontString, StileString, Dimensione, punto, FormatoString)
         Next
         punto.X = 0
         punto.Y = 0
@@ -334,32 +333,32 @@ Partial Public Class TecData
         gbStringhe.Add(New GraphicsPath())
         If k.Type = "SK" Then
             gbStringhe.Last.AddString(frmMainScreen.gbDizionario.Desc2(144) & " [" & frmMainScreen.gbUM(5).Unità & "]", fontString,
-                                      AngoloString, Dimensione, punto, FormatoString)
+                                      StileString, Dimensione, punto, FormatoString)
         Else
             gbStringhe.Last.AddString(frmMainScreen.gbDizionario.Desc2(2092) & " [" & frmMainScreen.gbUM(7).Unità & "]", fontString,
-                                      AngoloString, Dimensione, punto, FormatoString)
+                                      StileString, Dimensione, punto, FormatoString)
 
         End If
 
         'Disegna il punto selezionato
-        Dim posizioneScout As Point = Nothing
-        Dim larghezzaBorsa As Integer = 10
-        If rect <> Nothing Then larghezzaBorsa = 5
+        Dim posizionePunto As Point = Nothing
+        Dim larghezzaPunto As Integer = 10
+        If rect <> Nothing Then larghezzaPunto = 5
         With frmMainScreen
             ' The ud_ values are scaled without CustomUM, so they are taken to be in the displayed
             ' units already.
-            posizioneScout.X = .ud_Te.Value * ScalaTempX + InterceptTempX
+            posizionePunto.X = .ud_Te.Value * ScalaTempX + InterceptTempX
             ' Three cases apply. Index 1 plots ud_SC directly, a hidden selector plots ud_Tc
             ' directly, and otherwise Tc is converted to a pressure.
             If .box_SkTk.SelectedIndex = 1 Then
-                posizioneScout.Y = -.ud_SC.Value * ScalaTempY + InterceptTempY
+                posizionePunto.Y = -.ud_SC.Value * ScalaTempY + InterceptTempY
             ElseIf Not .box_SkTk.Visible Then
-                posizioneScout.Y = -.ud_Tc.Value * ScalaTempY + InterceptTempY
+                posizionePunto.Y = -.ud_Tc.Value * ScalaTempY + InterceptTempY
             Else
                 ' In the remaining case the Y value is an R744 pressure derived from Tc. Tc is
                 ' turned back from the display unit, shifted to kelvin with +273.15, and the p_D
                 ' result is divided by 100000 (100000 Pa = 1 bar) before the gbUM(7) conversion.
-                posizioneScout.Y = -(.gbUM(7).CustomUM(LibreriaRefrigerante.p_D("R744", .gbUM(5).ReverseCustomUM(.ud_Tc.Value) + 273.15)) / 100000) * ScalaTempY + InterceptTempY
+                posizionePunto.Y = -(.gbUM(7).CustomUM(LibreriaRefrigerante.p_D("R744", .gbUM(5).ReverseCustomUM(.ud_Tc.Value) + 273.15)) / 100000) * ScalaTempY + InterceptTempY
             End If
         End With
 
@@ -368,7 +367,7 @@ Partial Public Class TecData
         gbPuntoSelezionato.Reset()
         ' The ellipse is centred on the point. For example, a point at (300,200) with width 10
         ' gives a box from (295,195) of size 10x10.
-        gbPuntoSelezionato.AddEllipse(CInt(posizioneScout.X - larghezzaBorsa / 2), CInt(posizioneScout.Y - larghezzaBorsa / 2), larghezzaBorsa, larghezzaBorsa)
+        gbPuntoSelezionato.AddEllipse(CInt(posizionePunto.X - larghezzaPunto / 2), CInt(posizionePunto.Y - larghezzaPunto / 2), larghezzaPunto, larghezzaPunto)
 
         FormatoString.Alignment = StringAlignment.Near
 
@@ -384,34 +383,34 @@ Partial Public Class TecData
             punto.X = CalcolaX(minX + (maxX - minX) / 4 * 0, ScalaTempX, InterceptTempX) + 15
             punto.Y = CalcolaY(maxY, ScalaTempY, InterceptTempY) - 15
             gbStringheLegenda.Last.AddString("Limit at " & "25" & "%", fontString,
-                                      AngoloString, Dimensione, punto, FormatoString)
+                                      StileString, Dimensione, punto, FormatoString)
             gbStringheLegenda.Add(New GraphicsPath())
             punto.X = CalcolaX(minX + (maxX - minX) / 4 * 1, ScalaTempX, InterceptTempX) + 15
             punto.Y = CalcolaY(maxY, ScalaTempY, InterceptTempY) - 15
             gbStringheLegenda.Last.AddString("Limit at " & "50" & "%", fontString,
-                                      AngoloString, Dimensione, punto, FormatoString)
+                                      StileString, Dimensione, punto, FormatoString)
             gbStringheLegenda.Add(New GraphicsPath())
             punto.X = CalcolaX(minX + (maxX - minX) / 4 * 2, ScalaTempX, InterceptTempX) + 15
             punto.Y = CalcolaY(maxY, ScalaTempY, InterceptTempY) - 15
             gbStringheLegenda.Last.AddString("Limit at " & "75" & "%", fontString,
-                                      AngoloString, Dimensione, punto, FormatoString)
+                                      StileString, Dimensione, punto, FormatoString)
         Else
             'To draw Limit 60/65/70 Hz
             gbStringheLegenda.Add(New GraphicsPath())
             punto.X = CalcolaX(minX + (maxX - minX) / 4 * 0, ScalaTempX, InterceptTempX) + 15
             punto.Y = CalcolaY(maxY, ScalaTempY, InterceptTempY) - 15
             gbStringheLegenda.Last.AddString("Limit at " & "60Hz", fontString,
-                                      AngoloString, Dimensione, punto, FormatoString)
+                                      StileString, Dimensione, punto, FormatoString)
             gbStringheLegenda.Add(New GraphicsPath())
             punto.X = CalcolaX(minX + (maxX - minX) / 4 * 1, ScalaTempX, InterceptTempX) + 15
             punto.Y = CalcolaY(maxY, ScalaTempY, InterceptTempY) - 15
             gbStringheLegenda.Last.AddString("Limit at " & "65Hz", fontString,
-                                      AngoloString, Dimensione, punto, FormatoString)
+                                      StileString, Dimensione, punto, FormatoString)
             gbStringheLegenda.Add(New GraphicsPath())
             punto.X = CalcolaX(minX + (maxX - minX) / 4 * 2, ScalaTempX, InterceptTempX) + 15
             punto.Y = CalcolaY(maxY, ScalaTempY, InterceptTempY) - 15
             gbStringheLegenda.Last.AddString("Limit at " & "70Hz", fontString,
-                                      AngoloString, Dimensione, punto, FormatoString)
+                                      StileString, Dimensione, punto, FormatoString)
         End If
 
         gbStringheLegenda.Add(New GraphicsPath())
@@ -419,43 +418,43 @@ Partial Public Class TecData
         ' This text sits one row higher, 30 px above the top edge.
         punto.Y = CalcolaY(maxY, ScalaTempY, InterceptTempY) - 30
         gbStringheLegenda.Last.AddString("Additional cooling required", fontString,
-                                          AngoloString, Dimensione, punto, FormatoString)
+                                          StileString, Dimensione, punto, FormatoString)
 
         'Disegno le linee della legenda
         gbLineeLegenda = New List(Of GraphicsPath)
         ' Three legend segments run from quarter Temp (+15 px) to quarter Temp+1 (-10 px), 5 px
         ' above the top edge. Each one sits just under its label.
         For Temp = 0 To 2
-            gbLista.Clear()
-            gbLista.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 4 * Temp, ScalaTempX, InterceptTempX) + 15,
+            listaPunti.Clear()
+            listaPunti.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 4 * Temp, ScalaTempX, InterceptTempX) + 15,
                                   CalcolaY(gbMaxY, ScalaTempY, InterceptTempY) - 5))
-            gbLista.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 4 * (Temp + 1), ScalaTempX, InterceptTempX) - 10,
+            listaPunti.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 4 * (Temp + 1), ScalaTempX, InterceptTempX) - 10,
                                   CalcolaY(gbMaxY, ScalaTempY, InterceptTempY) - 5))
             gbLineeLegenda.Add(New GraphicsPath())
-            gbLineeLegenda.Last.AddLine(gbLista(0), gbLista(1))
+            gbLineeLegenda.Last.AddLine(listaPunti(0), listaPunti(1))
         Next
         'Disegno i rettangoli della Legenda della zona AHRI
-        gbLista.Clear()
+        listaPunti.Clear()
 
         ' The legend box spans from 2/8 to 3/8 of the X range minus 10 px, shifted 95 px right,
         ' and from 25 to 35 px above the top edge. For example, with a 60-degree range at 8.667 px
         ' each, it is about 55 px wide and 10 px tall, level with the text above.
         gbRettangoliLegenda = New List(Of GraphicsPath)
         gbRettangoliLegenda.Add(New GraphicsPath())
-        gbLista.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 8 * 2, ScalaTempX, InterceptTempX) + 15 + 80,
+        listaPunti.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 8 * 2, ScalaTempX, InterceptTempX) + 15 + 80,
                               CalcolaY(gbMaxY, ScalaTempY, InterceptTempY) - 25))
 
-        gbLista.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 8 * 3, ScalaTempX, InterceptTempX) - 10 + 15 + 80,
+        listaPunti.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 8 * 3, ScalaTempX, InterceptTempX) - 10 + 15 + 80,
                               CalcolaY(gbMaxY, ScalaTempY, InterceptTempY) - 25))
 
-        gbLista.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 8 * 3, ScalaTempX, InterceptTempX) - 10 + 15 + 80,
+        listaPunti.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 8 * 3, ScalaTempX, InterceptTempX) - 10 + 15 + 80,
                               CalcolaY(gbMaxY, ScalaTempY, InterceptTempY) - 35))
 
-        gbLista.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 8 * 2, ScalaTempX, InterceptTempX) + 15 + 80,
+        listaPunti.Add(New Point(CalcolaX(gbMinX + (gbMaxX - gbMinX) / 8 * 2, ScalaTempX, InterceptTempX) + 15 + 80,
                               CalcolaY(gbMaxY, ScalaTempY, InterceptTempY) - 35))
 
-        gbRettangoliLegenda.Last.AddPolygon(gbLista.ToArray)
-        gbLista.Clear()
+        gbRettangoliLegenda.Last.AddPolygon(listaPunti.ToArray)
+        listaPunti.Clear()
 
     End Sub
 

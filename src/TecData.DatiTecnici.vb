@@ -6,7 +6,6 @@ Partial Public Class TecData
         ' The combo is looked up by a name built from the compressor number, so a control with
         ' exactly that name must exist in Panel2.
         Dim CBComp As ComboBox = DirectCast(frmMainScreen.Panel2.Controls("box_Comp_" & frmMainScreen.gNumeroCompressore), ComboBox)
-        Dim CBECO As ComboBox = DirectCast(frmMainScreen.Panel2.Controls("box_ECO_" & frmMainScreen.gNumeroCompressore), ComboBox)
         Dim indexComp As Integer = CBComp.SelectedIndex
         Dim myComp As Compressor
 
@@ -67,12 +66,12 @@ Partial Public Class TecData
 
         ' Fit to the panel with a 10 px margin, using the smaller of the two ratios. For example,
         ' a 510x310 panel and a 1000x400 image give 0.5 and 0.75, so the zoom is 0.5.
-        Dim temp_zoomOrizzonatle As Double = (panel_Drawing.Width - 10) / ImgHigh.Width
-        Dim temp_zoomVerticale As Double = (panel_Drawing.Height - 10) / ImgHigh.Height
-        If (temp_zoomOrizzonatle > temp_zoomVerticale) Then
-            gbZoom = temp_zoomVerticale
+        Dim zoomOrizzontale As Double = (panel_Drawing.Width - 10) / ImgHigh.Width
+        Dim zoomVerticale As Double = (panel_Drawing.Height - 10) / ImgHigh.Height
+        If (zoomOrizzontale > zoomVerticale) Then
+            gbZoom = zoomVerticale
         Else
-            gbZoom = temp_zoomOrizzonatle
+            gbZoom = zoomOrizzontale
         End If
 
         ' When printing, the drawing is kept at its native size instead of being fitted to the
@@ -439,59 +438,59 @@ Partial Public Class TecData
             AddRow(tblTec, "", "")
             AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(109), "", "0_Bold")
 
-            Dim tempUnit As Integer = frmMainScreen.box_Unit.SelectedIndex
+            Dim indexUnit As Integer = frmMainScreen.box_Unit.SelectedIndex
             ' Condenser and fan records are found by adding the fan-speed index to the unit's
             ' first key, so the records for each speed must have consecutive keys. For example, a
             ' first key of 40 with speed index 2 reads key 42.
-            Dim tempIndex As Integer = frmMainScreen.gbUnitàCondensantiAria(tempUnit).KeyCond_1 + frmMainScreen.box_fanSpeed.SelectedIndex
-            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(141), frmMainScreen.gbUM(12).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Condensatori(tempIndex, "key").Volume))
-            tempIndex = frmMainScreen.gbUnitàCondensantiAria(tempUnit).KeyVent_1 + frmMainScreen.box_fanSpeed.SelectedIndex
+            Dim keyRecord As Integer = frmMainScreen.gbUnitàCondensantiAria(indexUnit).KeyCond_1 + frmMainScreen.box_fanSpeed.SelectedIndex
+            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(141), frmMainScreen.gbUM(12).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Condensatori(keyRecord, "key").Volume))
+            keyRecord = frmMainScreen.gbUnitàCondensantiAria(indexUnit).KeyVent_1 + frmMainScreen.box_fanSpeed.SelectedIndex
             AddRow(tblTec, "", "")
             AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(2145), "", "0_Bold")
-            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(218), frmMainScreen.gbUnitàCondensantiAria(tempUnit).nVent)
-            If Not frmMainScreen.gbFamiglieUnità(frmMainScreen.box_FamilyUnits.SelectedIndex).isEC Then AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(2080), frmMainScreen.gbUM(3).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").Volume_flow * zoomMotor))
+            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(218), frmMainScreen.gbUnitàCondensantiAria(indexUnit).nVent)
+            If Not frmMainScreen.gbFamiglieUnità(frmMainScreen.box_FamilyUnits.SelectedIndex).isEC Then AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(2080), frmMainScreen.gbUM(3).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").Volume_flow * zoomMotor))
             ' The phase count is the number after the first "/" in the supply text, e.g. "x/3/y"
             ' gives 3. A text with no "/" or with a non-numeric part there makes the indexing or
             ' CDbl throw.
-            Dim temp As Double = CDbl(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").PowerSupply.Split("/"c)(1))
+            Dim phases As Double = CDbl(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").PowerSupply.Split("/"c)(1))
             ' The fan data is chosen by the compressor motor factor, not by the speed box. In the
             ' 60 Hz branches every "50" in the supply text is replaced by "60".
             If zoomMotor = 1 Then
-                If temp = 3 Then
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(83), "230 - " & frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").PowerSupply)
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4005) & " (x1)", frmMainScreen.gbUM(1).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomPower_50Hz / 1000))
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1) @400V", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomCurrent_50Hz))
+                If phases = 3 Then
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(83), "230 - " & frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").PowerSupply)
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4005) & " (x1)", frmMainScreen.gbUM(1).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomPower_50Hz / 1000))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1) @400V", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomCurrent_50Hz))
                     ' For three-phase fans the 230 V current is the 400 V current times √3, e.g.
                     ' 1.0 A becomes about 1.73 A.
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1) @230V", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomCurrent_50Hz * Math.Sqrt(3)))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1) @230V", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomCurrent_50Hz * Math.Sqrt(3)))
                 Else
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(83), frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").PowerSupply)
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4005) & " (x1)", frmMainScreen.gbUM(1).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomPower_50Hz / 1000))
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1)", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomCurrent_50Hz))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(83), frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").PowerSupply)
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4005) & " (x1)", frmMainScreen.gbUM(1).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomPower_50Hz / 1000))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1)", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomCurrent_50Hz))
                 End If
             Else
-                If temp = 3 Then
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(83), "230 - " & frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").PowerSupply.Replace("50", "60"))
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4005) & " (x1)", frmMainScreen.gbUM(1).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomPower_60Hz / 1000))
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1) @400V", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomCurrent_60Hz))
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1) @230V", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomCurrent_60Hz * Math.Sqrt(3)))
+                If phases = 3 Then
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(83), "230 - " & frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").PowerSupply.Replace("50", "60"))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4005) & " (x1)", frmMainScreen.gbUM(1).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomPower_60Hz / 1000))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1) @400V", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomCurrent_60Hz))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1) @230V", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomCurrent_60Hz * Math.Sqrt(3)))
                 Else
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(83), frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").PowerSupply.Replace("50", "60"))
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4005) & " (x1)", frmMainScreen.gbUM(1).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomPower_60Hz / 1000))
-                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1)", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(tempIndex, "key").NomCurrent_60Hz))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(83), frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").PowerSupply.Replace("50", "60"))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4005) & " (x1)", frmMainScreen.gbUM(1).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomPower_60Hz / 1000))
+                    AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4006) & " (x1)", frmMainScreen.gbUM(10).CustomUMs(frmMainScreen.gbUnitàCondensantiAria.Ventilatori(keyRecord, "key").NomCurrent_60Hz))
                 End If
             End If
 
             AddRow(tblTec, "", "")
             AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(2146), "", "0_Bold")
-            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4004), frmMainScreen.gbUnitàCondensantiAria(tempUnit).RicName)
-            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(141), frmMainScreen.gbUM(12).CustomUMs(frmMainScreen.gbUnitàCondensantiAria(tempUnit).RicVolume))
+            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(4004), frmMainScreen.gbUnitàCondensantiAria(indexUnit).RicName)
+            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(141), frmMainScreen.gbUM(12).CustomUMs(frmMainScreen.gbUnitàCondensantiAria(indexUnit).RicVolume))
             AddRow(tblTec, "", "")
             AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(205), "", "0_Bold")
-            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(2084), frmMainScreen.gbUM(11).CustomUMs(frmMainScreen.gbUnitàCondensantiAria(tempUnit).Peso))
-            If frmMainScreen.gbUnitàCondensantiAria(tempUnit).HousingPeso > 0 Then
+            AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(2084), frmMainScreen.gbUM(11).CustomUMs(frmMainScreen.gbUnitàCondensantiAria(indexUnit).Peso))
+            If frmMainScreen.gbUnitàCondensantiAria(indexUnit).HousingPeso > 0 Then
                 ' The second weight row is the unit weight plus the housing weight.
-                AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(2149), frmMainScreen.gbUM(11).CustomUMs(frmMainScreen.gbUnitàCondensantiAria(tempUnit).Peso + frmMainScreen.gbUnitàCondensantiAria(tempUnit).HousingPeso))
+                AddRow(tblTec, frmMainScreen.gbDizionario.Desc2(2149), frmMainScreen.gbUM(11).CustomUMs(frmMainScreen.gbUnitàCondensantiAria(indexUnit).Peso + frmMainScreen.gbUnitàCondensantiAria(indexUnit).HousingPeso))
             End If
         End If
 

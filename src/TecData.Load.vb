@@ -365,7 +365,7 @@ Partial Public Class TecData
 
             Else
                 ' Air-cooled units use a fixed range of 27 to 43 instead of the compressor limits,
-                ' labelled with Desc2(199) as set at 124.
+                ' labelled with Desc2(199) as set for lbl_Tc above.
                 Me.ud_TcStart.Value = .gbUM(5).CustomUM(27)
                 Me.ud_TcEnd.Value = .gbUM(5).CustomUM(43)
             End If
