@@ -206,9 +206,9 @@ Public Class PerformanceTOT
                         ' every later variable-speed entry, and here ComponentiFS grows by the
                         ' unit count, not by 1. Exit For leaves only this inner loop, so the outer
                         ' scan continues.
-                        For I1 As Integer = i To xPSingleComp.Count - 1
-                            If xPSingleComp(I1).VS > 0 Then
-                                If xPSingleComp(i).FrequencyDescription_FS = xPSingleComp(I1).FrequencyDescription_VS Then
+                        For j As Integer = i To xPSingleComp.Count - 1
+                            If xPSingleComp(j).VS > 0 Then
+                                If xPSingleComp(i).FrequencyDescription_FS = xPSingleComp(j).FrequencyDescription_VS Then
                                     StessaFreq = True
                                     ComponentiFS += xPSingleComp(i).FS
                                 Else

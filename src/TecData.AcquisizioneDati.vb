@@ -35,7 +35,7 @@ Partial Public Class TecData
         If iscalcallpolyiter = False Then
             SingleComp.Mode = frmMS.box_Mode.SelectedIndex
             SingleComp.Refrigerant = frmMS.box_Refrigerant.SelectedItem
-            SingleComp.ReferanceT = frmMS.box_ReferenceT.SelectedIndex 'Il flag della Reference T è utilizzato solo nella funzione poliviariabili, ma è assegnato alle singole macchine per memorizzarlo nel file .ctmc
+            SingleComp.ReferanceT = frmMS.box_ReferenceT.SelectedIndex 'Il flag della Reference T è utilizzato solo nella funzione polivariabili, ma è assegnato alle singole macchine per memorizzarlo nel file .ctmc
             SingleComp.Flag_OH = frmMS.box_OH.SelectedIndex
             ' Only one of OH and Tasp is written; the other keeps whatever value SingleComp
             ' already held.
@@ -151,7 +151,7 @@ Partial Public Class TecData
                                 Case "T"c
                                     ' Uses the second space-separated word of the name; a name
                                     ' without a space throws here.
-                                    Select Case frmMS.Compressori(SingleComp.Compressor, "index").CName.ToString.Split(CChar(" "))(1)
+                                    Select Case frmMS.Compressori(SingleComp.Compressor, "index").CName.Split(" "c)(1)
                                         Case "A", "B", "C", "D", "F", "Q"
                                             SingleComp.MotorConnessione = "DOL-STAR"
                                         Case "S", "V", "Z", "W"
@@ -205,7 +205,6 @@ Partial Public Class TecData
                     ' The loop is 1-based and copies the error code of the first cycle entry with
                     ' the same name. With no match, ErrorCode keeps its previous value.
                     For j As Integer = 1 To .Ciclo.CountSingleComp
-                        Dim k = .Ciclo(j).CName
                         If SingleComp.CName = .Ciclo(j).CName Then
                             SingleComp.ErrorCode = .Ciclo(j).ErrorCode
                             Exit For
@@ -235,8 +234,7 @@ Partial Public Class TecData
             cbox = CType(frmMS.Panel2.Controls("box_Step_" & n), ComboBox)
             ' The first word of the step text is the number, e.g. "75 %" gives 75. A first word
             ' that is not numeric makes CDbl throw.
-            Dim StrToDbl() As String = Split(CStr(cbox.SelectedItem), " ")
-            SingleComp.StepValue = CDbl(StrToDbl(0))
+            SingleComp.StepValue = CDbl(Split(CStr(cbox.SelectedItem), " ")(0))
             cbox = CType(frmMS.Panel2.Controls("box_Eco_" & n), ComboBox)
             SingleComp.isEco = cbox.SelectedIndex
         End If

@@ -221,7 +221,6 @@ Partial Public Class TecData
         If Not My.Forms.frmMainScreen.gbIsAirCondUnit Then
             p.DashStyle = Drawing2D.DashStyle.Solid
             p.Width = 1
-            p.DashStyle = Drawing2D.DashStyle.Solid
             If (Not IsNothing(gbRettangoliLegenda) And LibreriaGrafica.gbIsSingleComp) Then
                 ' ciclica x le linee di griglia
                 For i = 0 To gbRettangoliLegenda.Count - 1
@@ -283,10 +282,10 @@ Partial Public Class TecData
 
     Private Sub boxMotoreGiuntoCoprigiunto_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles boxMotoreGiuntoCoprigiunto.SelectedIndexChanged
         'RIEMPIRE LA TABELLA CON: KW-ALBERO MOTORE - ALBERO COMPR - GIUNTO - COPRIGIUNTO
-        Dim temp() As String
+        Dim valori() As String
         Dim Chiave As Integer
-        Dim cols() As String = New String() {My.Forms.frmMainScreen.gbDizionario.Desc2(2134), My.Forms.frmMainScreen.gbDizionario.Desc2(2135), My.Forms.frmMainScreen.gbDizionario.Desc2(2136), My.Forms.frmMainScreen.gbDizionario.Desc2(2137), My.Forms.frmMainScreen.gbDizionario.Desc2(2138)}
-        ReDim temp(0 To cols.Count - 1)
+        Dim etichette() As String = New String() {My.Forms.frmMainScreen.gbDizionario.Desc2(2134), My.Forms.frmMainScreen.gbDizionario.Desc2(2135), My.Forms.frmMainScreen.gbDizionario.Desc2(2136), My.Forms.frmMainScreen.gbDizionario.Desc2(2137), My.Forms.frmMainScreen.gbDizionario.Desc2(2138)}
+        ReDim valori(0 To etichette.Count - 1)
 
         tblMotoreGiuntoCoprigiunto.Columns.Clear()
         If boxMotoreGiuntoCoprigiunto.Items.Count > 0 Then
@@ -294,31 +293,31 @@ Partial Public Class TecData
             ' The same compressor list GestisciMotoreGiuntoCoprigiunto filled the box from.
             Dim item As MotoreGiuntoCoprigiunto = My.Forms.frmMainScreen.ListaCompressori()(Me.gbComp, "index").MotoreGiuntoCoprigiuntoItem(Chiave)
 
-            temp(0) = item.kWMotore.ToString & " kW"
+            valori(0) = item.kWMotore.ToString & " kW"
             ' Shaft sizes are divided by 1000 before unit conversion, e.g. 28 becomes 0.028.
-            temp(1) = My.Forms.frmMainScreen.gbUM(13).CustomUM(item.AlberoMotore / 1000) & " " & My.Forms.frmMainScreen.gbUM(13).Unità
+            valori(1) = My.Forms.frmMainScreen.gbUM(13).CustomUM(item.AlberoMotore / 1000) & " " & My.Forms.frmMainScreen.gbUM(13).Unità
             ' A compressor shaft whose converted value is below 1 is shown as a dash. The test is
             ' on the converted value, so the result depends on the chosen unit.
             If My.Forms.frmMainScreen.gbUM(13).CustomUM(item.AlberoComp / 1000) < 1 Then
-                temp(2) = " - "
+                valori(2) = " - "
             Else
-                temp(2) = My.Forms.frmMainScreen.gbUM(13).CustomUM(item.AlberoComp / 1000) & " " & My.Forms.frmMainScreen.gbUM(13).Unità
+                valori(2) = My.Forms.frmMainScreen.gbUM(13).CustomUM(item.AlberoComp / 1000) & " " & My.Forms.frmMainScreen.gbUM(13).Unità
             End If
-            temp(3) = item.Giunto
-            temp(4) = item.Coprigiunto
+            valori(3) = item.Giunto
+            valori(4) = item.Coprigiunto
             item = Nothing
 
             ' DataGridView refuses rows while it has no columns. So the label column is added
             ' first, then one row per label, then the value column.
             tblMotoreGiuntoCoprigiunto.Columns.Add("", "")
             tblMotoreGiuntoCoprigiunto.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-            tblMotoreGiuntoCoprigiunto.Rows.Add(cols.Count)
+            tblMotoreGiuntoCoprigiunto.Rows.Add(etichette.Count)
             tblMotoreGiuntoCoprigiunto.Columns.Add("", "")
 
-            For i As Integer = 0 To cols.Count - 1
-                tblMotoreGiuntoCoprigiunto.Item(0, i).Value = cols(i)
+            For i As Integer = 0 To etichette.Count - 1
+                tblMotoreGiuntoCoprigiunto.Item(0, i).Value = etichette(i)
                 tblMotoreGiuntoCoprigiunto.Item(0, i).Style.Alignment = DataGridViewContentAlignment.MiddleLeft
-                tblMotoreGiuntoCoprigiunto.Item(1, i).Value = temp(i)
+                tblMotoreGiuntoCoprigiunto.Item(1, i).Value = valori(i)
             Next
 
         End If
@@ -470,8 +469,8 @@ Partial Public Class TecData
         ' Fits the drawing in the panel with a 10-pixel margin, and the smaller factor wins so
         ' both sides fit. Example: a 510 x 310 panel and a 1000 x 1000 image give 0.5 and 0.3, so
         ' 0.3 and a 300 x 300 canvas.
-        Wzoom = CDbl((Me.panel_Drawing.Width - 10) / ImgHigh.Width)
-        Hzoom = CDbl((Me.panel_Drawing.Height - 10) / ImgHigh.Height)
+        Wzoom = (Me.panel_Drawing.Width - 10) / ImgHigh.Width
+        Hzoom = (Me.panel_Drawing.Height - 10) / ImgHigh.Height
 
         If Wzoom > Hzoom Then
             gbZoom = Hzoom
@@ -486,10 +485,6 @@ Partial Public Class TecData
 
     Private Sub panel_Drawing_Paint(sender As Object, e As PaintEventArgs) Handles panel_Drawing.Paint
         With panel_Drawing
-            Dim aa As Integer = .ClientRectangle.Left
-            Dim bb As Integer = .ClientRectangle.Left + .ClientRectangle.Width
-            Dim cc As Integer = .ClientRectangle.Top
-            Dim dd As Integer = .ClientRectangle.Top
             ' Width - 1 and Height - 1 keep the right and bottom edges of the border inside the
             ' panel.
             e.Graphics.DrawRectangle(Pens.SteelBlue, .ClientRectangle.X, .ClientRectangle.Y, .Width - 1, .Height - 1)
@@ -540,7 +535,6 @@ Partial Public Class TecData
 
     Private Sub cmd_ConnectionPDF_Click(sender As Object, e As EventArgs) Handles cmd_ConnectionPDF.Click
         Try
-            Dim myProcess As New Process
             If Not My.Forms.frmMainScreen.gbIsAirCondUnit Then
                 ' Any failure to open the file, such as a missing PDF or no associated viewer,
                 ' ends in the same message shown for condensing units.
@@ -619,7 +613,7 @@ Partial Public Class TecData
             .AddText(vbCr)
             .AddText(vbCr)
             .AddText("______________________________________________________________________________________________________________" & vbCr)
-            .AddText(My.Forms.frmMainScreen.gbDizionario.Item(721).ToString & vbCr)
+            .AddText(My.Forms.frmMainScreen.gbDizionario.Item(721) & vbCr)
             .AddText("______________________________________________________________________________________________________________" & vbCr)
 
         End With

@@ -73,7 +73,7 @@ Partial Public Class TecData
             .AddText(vbCr)
             .AddText(vbCr)
             .AddText("______________________________________________________________________________________________________________" & vbCr)
-            .AddText(frmMainScreen.gbDizionario.Item(721).ToString & vbCr)
+            .AddText(frmMainScreen.gbDizionario.Item(721) & vbCr)
             .AddText("______________________________________________________________________________________________________________" & vbCr)
         End With
         ' Each export replaces the whole clipboard text, then confirms with a message.
