@@ -76,7 +76,7 @@ Partial Public Class TecData
             gbMax_r = 40
             'set first data point to 1 (not zero) AS THIS HOLDS COLUMN VALUES
             Dim ir As Integer = 1
-            'set first data point for (rows)
+            'set first data column (columns 0 and 1 hold the labels)
             Dim ic As Integer = 2
             'loop counter for tc values
             Dim im As Integer = 0
@@ -97,18 +97,18 @@ Partial Public Class TecData
                     'gotta reset the column counter 
                     ic = 2
                 End While
-                Dim qsb As Integer
+                Dim blockMaxCols As Integer
                 ' Longer cell text leaves room for fewer columns: 8 to 10 characters allow 8, over
                 ' 10 allow 6, otherwise 11.
                 If strCellValue.Length > 7 And strCellValue.Length < 11 Then
-                    qsb = 8
+                    blockMaxCols = 8
                 ElseIf strCellValue.Length > 10 Then
-                    qsb = 6
+                    blockMaxCols = 6
                 Else
-                    qsb = 11
+                    blockMaxCols = 11
                 End If
                 ' Keeps the narrowest width found over all blocks.
-                gbMax_c = Math.Min(qsb, gbMax_c)
+                gbMax_c = Math.Min(blockMaxCols, gbMax_c)
                 im = im + 1
                 ' Each block spans the steps plus 2 rows; start 30, end 50, step 5 gives 4 steps,
                 ' so block 1 starts at row 7.
@@ -118,9 +118,7 @@ Partial Public Class TecData
             Dim ii As Integer = 0
             'find largene matrix by finding rows with parameter and columns
             If tblPerformanceDetails.Columns.Count > 2 Then
-                Dim tempIr As Integer = tblPerformanceDetails.Rows.Count - 1
-
-                For ii = 1 To tempIr
+                For ii = 1 To tblPerformanceDetails.Rows.Count - 1
                     ' The first empty cell in column 2 ends the rows of one parameter group.
                     If tblPerformanceDetails.Item(2, ii).Value = Nothing Then
                         Exit For

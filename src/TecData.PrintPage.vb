@@ -19,40 +19,29 @@ Partial Class TecData
         Dim FontTitle3 As New Font("Arial", 7, FontStyle.Bold)
         Dim FontTitle0Big As New Font("Arial", 10, FontStyle.Regular)
         Dim FontTitle1Big As New Font("Arial", 10, FontStyle.Bold)
-        Dim FontTable1 As New Font("Arial", 9, FontStyle.Bold)
         Dim FontNormal As New Font("Arial", 8, FontStyle.Regular)
         Dim FontFooter As New Font("Arial", 5, FontStyle.Regular)
-        Dim FontFooterBold As New Font("Arial", 5, FontStyle.Bold)
         Dim FontNoteFoot As New Font("Arial", 7.5, FontStyle.Regular)
         Dim FontFoot2 As New Font("Arial", 8, FontStyle.Bold)
         Dim PenBlack As Pen = New Pen(Brushes.Black)
 
-        Dim RectF As RectangleF
         ' sf is shared by most sections, which change its Alignment and LineAlignment as they
         ' go. Each draw relies on the state the previous one left. It starts right-aligned
         ' (Far), so values drawn at a_X2 end at the right margin.
         Dim sf As New StringFormat
-        Dim sfV As New StringFormat
         Dim sfH As New StringFormat
-
-        sfV.LineAlignment = StringAlignment.Center
-        sfV.Alignment = StringAlignment.Center
 
         Dim Temp1 As String
         Dim Temp2 As String
-        Dim temp3 As String
         Dim y As Integer
         ' w and wDoc are one text line, 0.14 inch in the default printer unit.
         Dim w As Integer = 14
         Dim wDoc As Integer = 14
         Dim DimSezTab As Integer = 10
-        Dim MargineTab As Integer = 5
         Dim RectOriginDraw As Rectangle
         Dim PenBlueGrid As New Pen(Brushes.SteelBlue, 2)
         Dim perf As New Performance
         Dim Txt As String
-        Dim Tx_bt As String
-        Dim sk As Integer
 
         ' perf is later passed to GestisciAppEnvelope and read for gbStep, so this call runs
         ' first on every page.
@@ -72,7 +61,6 @@ Partial Class TecData
         Dim a_xm As Integer 'margin-centro
         ' a_xm is stored as an integer; e.g. a_x 70 and a_X2 780 → 425.
         a_xm = (a_X2 + a_x) / 2
-        Dim b As Integer = 0
         ' Ecodesign column edges: the first column is 327 wide, then three columns of 75, and
         ' the last runs to a_X2. Example: a_x 40 → edges at 367, 442, 517 and 592.
         Dim a_x1 As Integer = a_x + 327
@@ -80,7 +68,7 @@ Partial Class TecData
         Dim a_x22 As Integer = a_x11 + 75
         Dim a_x3 As Integer = a_x22 + 75
         Dim contatore1 As Integer = 0
-        Dim contatore2 As Boolean = False
+        Dim cinqueCondizioni As Boolean = False
 
         ' cyAdress is the top of the lowest address line, at y 100; lines stack upward from
         ' it.
@@ -287,10 +275,10 @@ Partial Class TecData
                     If Not IsNothing(gbCampo) Then
                         e.Graphics.SetClip(gbCampo.Item(0))
                         For bt = 1 To gbCampo.Count - 1
-                            Dim newpath As New Region(gbCampo(bt))
+                            Dim regioneCampo As New Region(gbCampo(bt))
 
-                            e.Graphics.IntersectClip(newpath)
-                            newpath.Dispose()
+                            e.Graphics.IntersectClip(regioneCampo)
+                            regioneCampo.Dispose()
 
                         Next
                         e.Graphics.ResetTransform()
@@ -432,7 +420,6 @@ Partial Class TecData
                     If Not frmMainScreen.gbIsAirCondUnit Then
                         PenBlack.DashStyle = Drawing2D.DashStyle.Solid
                         PenBlack.Width = 1
-                        PenBlack.DashStyle = Drawing2D.DashStyle.Solid
                         ' Legend rectangles are filled only when gbCampoCooling has areas.
                         If Not IsNothing(gbRettangoliLegenda) And gbIsSingleComp Then
                             For bt = 0 To gbRettangoliLegenda.Count - 1
@@ -657,15 +644,15 @@ Partial Class TecData
                             ' from the end, so only that row and the entries after it are
                             ' checked.
                             For bt = arrTables.Count - 1 To 0 Step -1
-                                Dim str As String = arrTables(bt)(0).ToString.Split(" ")(0)
-                                If str = "LI:" OrElse str = "LO:" OrElse str = "SC:" OrElse str = "19:" Then
+                                Dim chiave As String = arrTables(bt)(0).Split(" ")(0)
+                                If chiave = "LI:" OrElse chiave = "LO:" OrElse chiave = "SC:" OrElse chiave = "19:" Then
                                     If is2stageECO = 1 Then
                                         ' Remove is given the array instance itself, so the
                                         ' entry at bt is the one removed even if another row
                                         ' holds the same texts.
                                         arrTables.Remove(arrTables(bt))
                                     End If
-                                ElseIf str = "18:" Then
+                                ElseIf chiave = "18:" Then
                                     If is2stageECO = 2 Then
                                         arrTables.Remove(arrTables(bt))
                                     End If
@@ -875,10 +862,10 @@ Partial Class TecData
                     If Not IsNothing(gbCampo) Then
                         e.Graphics.SetClip(gbCampo.Item(0))
                         For bt = 1 To gbCampo.Count - 1
-                            Dim newpath As New Region(gbCampo(bt))
+                            Dim regioneCampo As New Region(gbCampo(bt))
 
-                            e.Graphics.IntersectClip(newpath)
-                            newpath.Dispose()
+                            e.Graphics.IntersectClip(regioneCampo)
+                            regioneCampo.Dispose()
 
                         Next
                         e.Graphics.ResetTransform()
@@ -999,7 +986,6 @@ Partial Class TecData
                     If Not frmMainScreen.gbIsAirCondUnit Then
                         PenBlack.DashStyle = Drawing2D.DashStyle.Solid
                         PenBlack.Width = 1
-                        PenBlack.DashStyle = Drawing2D.DashStyle.Solid
                         If Not IsNothing(gbRettangoliLegenda) And gbIsSingleComp Then
                             For bt = 0 To gbRettangoliLegenda.Count - 1
                                 If gbCampoCooling.Count > 0 Then e.Graphics.FillPath(Brushes.LightSteelBlue, gbRettangoliLegenda(bt))
@@ -1108,18 +1094,18 @@ Partial Class TecData
                         ' Each of these labels is split on "=": the text before it goes left,
                         ' and the text after it is right-aligned at a_X2. A label without "="
                         ' throws here, because only the SC row is wrapped in Try.
-                        Temp2 = lbl_Tamb.Text.Split("=").ToArray(0)
+                        Temp2 = lbl_Tamb.Text.Split("=")(0)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                        Temp2 = lbl_Tamb.Text.Split("=").ToArray(1)
+                        Temp2 = lbl_Tamb.Text.Split("=")(1)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
 
                         y += w
                         e.Graphics.DrawLine(Pens.LightSteelBlue, a_x, y, a_X2, y)
 
-                        Temp2 = lbl_Tasp.Text.Split("=").ToArray(0)
+                        Temp2 = lbl_Tasp.Text.Split("=")(0)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                        Temp2 = lbl_Tasp.Text.Split("=").ToArray(1)
+                        Temp2 = lbl_Tasp.Text.Split("=")(1)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
 
@@ -1130,9 +1116,9 @@ Partial Class TecData
 
                             e.Graphics.DrawLine(Pens.LightSteelBlue, a_x, y, a_X2, y)
 
-                            Temp2 = lbl_SC.Text.Split("=").ToArray(0)
+                            Temp2 = lbl_SC.Text.Split("=")(0)
                             e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                            Temp2 = lbl_SC.Text.Split("=").ToArray(1)
+                            Temp2 = lbl_SC.Text.Split("=")(1)
                             e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
 
@@ -1143,9 +1129,9 @@ Partial Class TecData
 
                         e.Graphics.DrawLine(Pens.LightSteelBlue, a_x, y, a_X2, y)
 
-                        Temp2 = lbl_Freq.Text.Split("=").ToArray(0)
+                        Temp2 = lbl_Freq.Text.Split("=")(0)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                        Temp2 = lbl_Freq.Text.Split("=").ToArray(1)
+                        Temp2 = lbl_Freq.Text.Split("=")(1)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
                         y += w
@@ -1241,51 +1227,51 @@ Partial Class TecData
                         y += w
                         e.Graphics.DrawLine(Pens.LightSteelBlue, a_x, y, a_X2, y)
 
-                        Temp2 = lbl_Tamb1.Text.Split("=").ToArray(0)
+                        Temp2 = lbl_Tamb1.Text.Split("=")(0)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                        Temp2 = lbl_Tamb1.Text.Split("=").ToArray(1)
+                        Temp2 = lbl_Tamb1.Text.Split("=")(1)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
 
                         y += w
                         e.Graphics.DrawLine(Pens.LightSteelBlue, a_x, y, a_X2, y)
 
-                        Temp2 = lbl_Tasp1.Text.Split("=").ToArray(0)
+                        Temp2 = lbl_Tasp1.Text.Split("=")(0)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                        Temp2 = lbl_Tasp1.Text.Split("=").ToArray(1)
+                        Temp2 = lbl_Tasp1.Text.Split("=")(1)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
 
                         y += w
                         e.Graphics.DrawLine(Pens.LightSteelBlue, a_x, y, a_X2, y)
 
-                        Temp2 = lbl_SC1.Text.Split("=").ToArray(0)
+                        Temp2 = lbl_SC1.Text.Split("=")(0)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                        Temp2 = lbl_SC1.Text.Split("=").ToArray(1)
+                        Temp2 = lbl_SC1.Text.Split("=")(1)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
                         y += w
                         e.Graphics.DrawLine(Pens.LightSteelBlue, a_x, y, a_X2, y)
 
-                        Temp2 = lbl_Freq1.Text.Split("=").ToArray(0)
+                        Temp2 = lbl_Freq1.Text.Split("=")(0)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                        Temp2 = lbl_Freq1.Text.Split("=").ToArray(1)
+                        Temp2 = lbl_Freq1.Text.Split("=")(1)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
                         y += w
                         e.Graphics.DrawLine(Pens.LightSteelBlue, a_x, y, a_X2, y)
 
-                        Temp2 = lbl_Step1.Text.Split("=").ToArray(0)
+                        Temp2 = lbl_Step1.Text.Split("=")(0)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                        Temp2 = lbl_Step1.Text.Split("=").ToArray(1)
+                        Temp2 = lbl_Step1.Text.Split("=")(1)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
                         y += w
                         e.Graphics.DrawLine(Pens.LightSteelBlue, a_x, y, a_X2, y)
 
-                        Temp2 = lbl_EvOH1.Text.Split("=").ToArray(0)
+                        Temp2 = lbl_EvOH1.Text.Split("=")(0)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_x, y)
-                        Temp2 = lbl_EvOH1.Text.Split("=").ToArray(1)
+                        Temp2 = lbl_EvOH1.Text.Split("=")(1)
                         e.Graphics.DrawString(Temp2, FontTitle0, Brushes.Black, a_X2, y, sf)
 
                         y += w
@@ -1396,7 +1382,7 @@ Partial Class TecData
 
                     y += 18
                     y += wDoc
-                    Dim ImgErp As Image = New Bitmap(5, 5)
+                    Dim ImgErp As Image
 
                     ImgErp = Image.FromFile(My.Application.Info.DirectoryPath & "/figures/logo/ERP.emf")
                     If frmMainScreen.EcoDesignCert = Welrevio.ErpCertification.Logo Then
@@ -1442,10 +1428,10 @@ Partial Class TecData
 
                     ' Text in row 2 selects the five-condition layout (A, B, C, D and 3),
                     ' which adds two rows to the first table. An empty row 2 gives the
-                    ' three-condition layout (A, 2, 3). contatore2 keeps the choice for the
+                    ' three-condition layout (A, 2, 3). cinqueCondizioni keeps the choice for the
                     ' tables below and for the last table's Rumorosita index.
                     If tblEcodesign(0, contatore1).Value <> "" Then
-                        contatore2 = True
+                        cinqueCondizioni = True
                         For zz = 0 To (1)
                             y += (wDoc)
                             e.Graphics.DrawLine(Pens.SteelBlue, a_x, y, a_X2, y)
@@ -1513,10 +1499,10 @@ Partial Class TecData
                         ' the main text's right edge, lowered by half the main height.
                         ' Example: main 20 wide, subscript 6 → main spans c−13..c+7 and
                         ' subscript c+7..c+13.
-                        Dim TempSz As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                        Dim TempSz2 As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                        e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - TempSz2.Width / 2, y, sf)
-                        e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + TempSz.Width / 2, y + TempSz.Height \ 2, sf)
+                        Dim szSimbolo As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                        Dim szPedice As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                        e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - szPedice.Width / 2, y, sf)
+                        e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + szSimbolo.Width / 2, y + szSimbolo.Height \ 2, sf)
 
                         e.Graphics.DrawString(tblEcodesign(2, contatore1).Value, FontNormal, Brushes.Black, (a_x11 + a_x22) / 2, y, sf)
                         e.Graphics.DrawString(tblEcodesign(3, contatore1).Value, FontNormal, Brushes.Black, (a_x22 + a_x3) / 2, y, sf)
@@ -1548,7 +1534,7 @@ Partial Class TecData
                     e.Graphics.FillRectangle(Brushes.SteelBlue, a_x, y, a_X2 - a_x, w)
                     e.Graphics.DrawRectangle(Pens.SteelBlue, a_x, y, a_X2 - a_x, w)
                     sf.Alignment = StringAlignment.Near
-                    If contatore2 Then
+                    If cinqueCondizioni Then
                         e.Graphics.DrawString(.gbDizionario(710) & " 25°C (" & .gbDizionario(711) & " B)", FontTitle1, Brushes.White, a_x + DimSymbolStr, y, sf)
                         Temp2 = "B"
                     Else
@@ -1571,10 +1557,10 @@ Partial Class TecData
                         e.Graphics.DrawString(tblEcodesign(0, contatore1).Value, FontNormal, Brushes.Black, a_x + DimSymbolStr, y, sf)
                         sf.Alignment = StringAlignment.Center
                         Temp1 = PotenzeRef(j)
-                        Dim TempSz As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                        Dim TempSz2 As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                        e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - TempSz2.Width / 2, y, sf)
-                        e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + TempSz.Width / 2, y + TempSz.Height \ 2, sf)
+                        Dim szSimbolo As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                        Dim szPedice As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                        e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - szPedice.Width / 2, y, sf)
+                        e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + szSimbolo.Width / 2, y + szSimbolo.Height \ 2, sf)
 
                         e.Graphics.DrawString(tblEcodesign(2, contatore1).Value, FontNormal, Brushes.Black, (a_x11 + a_x22) / 2, y, sf)
                         e.Graphics.DrawString(tblEcodesign(3, contatore1).Value, FontNormal, Brushes.Black, (a_x22 + a_x3) / 2, y, sf)
@@ -1597,7 +1583,7 @@ Partial Class TecData
                     contatore1 += 1
 
 
-                    If contatore2 Then
+                    If cinqueCondizioni Then
 
 
                         'Quarta Tabella
@@ -1627,10 +1613,10 @@ Partial Class TecData
                             sf.Alignment = StringAlignment.Center
                             Temp1 = PotenzeRef(j)
                             Temp2 = "C"
-                            Dim TempSz As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                            Dim TempSz2 As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                            e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - TempSz2.Width / 2, y, sf)
-                            e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + TempSz.Width / 2, y + TempSz.Height \ 2, sf)
+                            Dim szSimbolo As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                            Dim szPedice As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                            e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - szPedice.Width / 2, y, sf)
+                            e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + szSimbolo.Width / 2, y + szSimbolo.Height \ 2, sf)
 
                             e.Graphics.DrawString(tblEcodesign(2, contatore1).Value, FontNormal, Brushes.Black, (a_x11 + a_x22) / 2, y, sf)
                             e.Graphics.DrawString(tblEcodesign(3, contatore1).Value, FontNormal, Brushes.Black, (a_x22 + a_x3) / 2, y, sf)
@@ -1679,10 +1665,10 @@ Partial Class TecData
                             sf.Alignment = StringAlignment.Center
                             Temp1 = PotenzeRef(j)
                             Temp2 = "D"
-                            Dim TempSz As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                            Dim TempSz2 As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                            e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - TempSz2.Width / 2, y, sf)
-                            e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + TempSz.Width / 2, y + TempSz.Height \ 2, sf)
+                            Dim szSimbolo As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                            Dim szPedice As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                            e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - szPedice.Width / 2, y, sf)
+                            e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + szSimbolo.Width / 2, y + szSimbolo.Height \ 2, sf)
 
                             e.Graphics.DrawString(tblEcodesign(2, contatore1).Value, FontNormal, Brushes.Black, (a_x11 + a_x22) / 2, y, sf)
                             e.Graphics.DrawString(tblEcodesign(3, contatore1).Value, FontNormal, Brushes.Black, (a_x22 + a_x3) / 2, y, sf)
@@ -1734,10 +1720,10 @@ Partial Class TecData
                         sf.Alignment = StringAlignment.Center
                         Temp1 = PotenzeRef(j)
                         Temp2 = "3"
-                        Dim TempSz As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                        Dim TempSz2 As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
-                        e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - TempSz2.Width / 2, y, sf)
-                        e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + TempSz.Width / 2, y + TempSz.Height \ 2, sf)
+                        Dim szSimbolo As Size = Size.Round(e.Graphics.MeasureString(Temp1, FontNormal, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                        Dim szPedice As Size = Size.Round(e.Graphics.MeasureString(Temp2, FontFooter, New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic))
+                        e.Graphics.DrawString(Temp1, FontNormal, Brushes.Black, (a_x11 + a_x1) / 2 - szPedice.Width / 2, y, sf)
+                        e.Graphics.DrawString(Temp2, FontFooter, Brushes.Black, (a_x11 + a_x1) / 2 + szSimbolo.Width / 2, y + szSimbolo.Height \ 2, sf)
 
                         e.Graphics.DrawString(tblEcodesign(2, contatore1).Value, FontNormal, Brushes.Black, (a_x11 + a_x22) / 2, y, sf)
                         e.Graphics.DrawString(tblEcodesign(3, contatore1).Value, FontNormal, Brushes.Black, (a_x22 + a_x3) / 2, y, sf)
@@ -1777,9 +1763,9 @@ Partial Class TecData
                     ' still available: 6 in the three-condition layout (entry 1 is skipped)
                     ' and 7 otherwise.
                     For riga = contatore1 To tblEcodesign.Rows.Count - 1
-                        If indRumorosita = 1 And contatore2 = False Then indRumorosita = indRumorosita + 1
-                        If contatore1 = tblEcodesign.RowCount - 3 Or (contatore1 = tblEcodesign.RowCount - 5 And contatore2 = True) Then e.Graphics.DrawLine(Pens.SteelBlue, a_x11, y, a_x11, y + w)
-                        If contatore1 = tblEcodesign.RowCount - 3 Or (contatore1 = tblEcodesign.RowCount - 5 And contatore2 = True) Then e.Graphics.DrawLine(Pens.SteelBlue, a_x3, y, a_x3, y + w)
+                        If indRumorosita = 1 And cinqueCondizioni = False Then indRumorosita = indRumorosita + 1
+                        If contatore1 = tblEcodesign.RowCount - 3 Or (contatore1 = tblEcodesign.RowCount - 5 And cinqueCondizioni = True) Then e.Graphics.DrawLine(Pens.SteelBlue, a_x11, y, a_x11, y + w)
+                        If contatore1 = tblEcodesign.RowCount - 3 Or (contatore1 = tblEcodesign.RowCount - 5 And cinqueCondizioni = True) Then e.Graphics.DrawLine(Pens.SteelBlue, a_x3, y, a_x3, y + w)
                         FontNormal = FontTitle0
                         y += (wDoc)
                         e.Graphics.DrawLine(Pens.SteelBlue, a_x, y, a_X2, y)
@@ -1814,17 +1800,17 @@ Partial Class TecData
 
                     sf.Alignment = StringAlignment.Near
 
-                    Dim wordWritten As Integer
-                    ' The first letter of the unit name picks the document. wordWritten is the
+                    Dim codiceDocumento As Integer
+                    ' The first letter of the unit name picks the document. codiceDocumento is the
                     ' index for ComboManuals.DocumentName and, plus 30000, the dictionary key
                     ' of its caption.
                     If (.box_Unit.SelectedItem.ToString)(0) = "E" Then
-                        wordWritten = 64
+                        codiceDocumento = 64
                     Else
-                        wordWritten = 92
+                        codiceDocumento = 92
                     End If
 
-                    e.Graphics.DrawString(.gbDizionario(30000 + wordWritten) & ": " & ComboManuals.DocumentName(wordWritten), FontTitle0, Brushes.Black, a_x, y, sf)
+                    e.Graphics.DrawString(.gbDizionario(30000 + codiceDocumento) & ": " & ComboManuals.DocumentName(codiceDocumento), FontTitle0, Brushes.Black, a_x, y, sf)
 
                 End With
 
@@ -1861,7 +1847,7 @@ Partial Class TecData
 
                 ' The ECO selector is looked up by name for the current compressor; it must
                 ' exist in Panel2, or reading SelectedIndex below fails on Nothing.
-                Dim cb2 As ComboBox = frmMain.Panel2.Controls.Item("box_Eco_" & frmMain.gNumeroCompressore)
+                Dim cbEco As ComboBox = frmMain.Panel2.Controls.Item("box_Eco_" & frmMain.gNumeroCompressore)
 
                 ' gbStep is taken from perf on every performance page.
                 gbStep = perf.StepValue
@@ -1881,7 +1867,7 @@ Partial Class TecData
 
                 ' Index 0 of the ECO selector means no ", with ECO" suffix, and the SC row
                 ' then follows box_SC. Any other index prints Desc2(66) as the SC value.
-                If cb2.SelectedIndex = 0 Then
+                If cbEco.SelectedIndex = 0 Then
                     e.Graphics.DrawString(frmMain.gbDizionario.Desc2(84), FontTitle0, Brushes.Black, a_x, y)
                     e.Graphics.DrawString(box_SkTk.SelectedItem & Stepper, FontTitle0, Brushes.Black, a_X2, y, sf)
                 Else
@@ -1894,7 +1880,7 @@ Partial Class TecData
 
                 'SC
 
-                If cb2.SelectedIndex = 0 Then
+                If cbEco.SelectedIndex = 0 Then
 
                     If box_SC.Visible Then
 
